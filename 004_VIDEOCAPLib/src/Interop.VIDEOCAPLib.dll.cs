@@ -117,6 +117,40 @@ namespace VIDEOCAPLib
     }
 
     /// <summary>
+    /// Coclass interfaces: each carries the GUID of the interface it extends and names the class
+    /// that creating it with new makes.
+    /// </summary>
+    [ComImport, Guid("5C67BD7A-E0FA-41EF-8A03-F04DE42B9705"), CoClass(typeof(TVChannelsClass))]
+    public interface TVChannels : ITVChannels
+    {
+    }
+
+    [ComImport, Guid("23A87658-4229-4F90-8E1A-05EBB407B71B"), CoClass(typeof(VideoCompressorClass))]
+    public interface VideoCompressor : IVideoCompressor
+    {
+    }
+
+    [ComImport, Guid("19534C76-9593-4369-B2EF-7163D0AC5553"), CoClass(typeof(VideoCompressorsClass))]
+    public interface VideoCompressors : IVideoCompressors
+    {
+    }
+
+    [ComImport, Guid("A6E98D4D-D86D-47D2-9C88-9C9CDA17B09C"), CoClass(typeof(VideoInputsClass))]
+    public interface VideoInputs : IVideoInputs
+    {
+    }
+
+    [ComImport, Guid("DD55C4EB-00E7-46AD-8137-E5A3EFA206E8"), CoClass(typeof(VideoFormatsClass))]
+    public interface VideoFormats : IVideoFormats
+    {
+    }
+
+    [ComImport, Guid("5B0BD413-EBC9-4B48-9F99-414B25C867CE"), CoClass(typeof(WMVProfilesClass))]
+    public interface WMVProfiles : IWMVProfiles
+    {
+    }
+
+    /// <summary>
     /// Creatable coclass for the channel collection. Its members are extern and use the same
     /// DispIds as ITVChannels, so any change to one must be matched in the other.
     /// </summary>
@@ -143,6 +177,12 @@ namespace VIDEOCAPLib
     [ComImport, ComSourceInterfaces("VIDEOCAPLib._DVideoCapEvents\0\0"), ClassInterface(ClassInterfaceType.None), Guid("77787F1F-5E58-46A1-B8E0-436101496A91"), TypeLibType(TypeLibTypeFlags.FControl | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FCanCreate)]
     public class VideoCapClass : _DVideoCap, VideoCap, _DVideoCapEvents_Event
     {
+        public virtual extern event _DVideoCapEvents_ClickEventHandler Click;
+        public virtual extern event _DVideoCapEvents_MouseMoveEventHandler MouseMove;
+        public virtual extern event _DVideoCapEvents_DblClickEventHandler DblClick;
+        public virtual extern event _DVideoCapEvents_CapturingEventHandler Capturing;
+        public virtual extern event _DVideoCapEvents_SampleBufferEventHandler SampleBuffer;
+        public virtual extern event _DVideoCapEvents_DeviceChangeEventHandler DeviceChange;
         /// <summary>
         /// Starts capture and returns a short status code from the control.
         /// </summary>

@@ -312,6 +312,50 @@ namespace VIDEOCAPLib {
     /// </summary>
     [System.Runtime.InteropServices.ComVisible(false)]
     public delegate void _DVideoCapEvents_DeviceChangeEventHandler();
+    
+    /// <summary>
+    /// The events of the _DVideoCapEvents source interface, one for each of its methods, as .NET
+    /// events.
+    /// </summary>
+    [System.Runtime.InteropServices.ComVisible(false)]
+    public interface _DVideoCapEvents_Event {
+        
+        event _DVideoCapEvents_ClickEventHandler Click;
+        
+        event _DVideoCapEvents_MouseMoveEventHandler MouseMove;
+        
+        event _DVideoCapEvents_DblClickEventHandler DblClick;
+        
+        event _DVideoCapEvents_CapturingEventHandler Capturing;
+        
+        event _DVideoCapEvents_SampleBufferEventHandler SampleBuffer;
+        
+        event _DVideoCapEvents_DeviceChangeEventHandler DeviceChange;
+    }
+    
+    /// <summary>
+    /// Coclass interface of the capture control: _DVideoCap with its events.
+    /// </summary>
+    [System.Runtime.InteropServices.ComImportAttribute()]
+    [System.Runtime.InteropServices.GuidAttribute("9658F149-A4E1-4723-9250-C6E9260B15F3")]
+    [System.Runtime.InteropServices.CoClassAttribute(typeof(VideoCapClass))]
+    public interface VideoCap : _DVideoCap, _DVideoCapEvents_Event {
+    }
+    
+    /// <summary>
+    /// One video capture device, as the control lists it.
+    /// </summary>
+    public interface Device {
+        
+        string Name { get; }
+    }
+    
+    /// <summary>
+    /// The video capture devices attached, in the control's order; the position of a device is the
+    /// index that the control's Device property takes.
+    /// </summary>
+    public interface Devices : System.Collections.IEnumerable {
+    }
 
     /// <summary>
     /// Creating this class with new asks COM for the object registered under this GUID, so the GUID

@@ -15,6 +15,27 @@ namespace UMHCONTROLLib
     public class UMHControlClass : _DUMHControl, UMHControl, _DUMHControlEvents_Event
     {
         
+        [System.Runtime.InteropServices.DispId(1)]
+        public virtual extern short bytes { get; set; }
+        
+        [System.Runtime.InteropServices.DispId(2)]
+        public virtual extern short addr { get; set; }
+        
+        [System.Runtime.InteropServices.DispId(3)]
+        public virtual extern short cas { get; set; }
+        
+        [System.Runtime.InteropServices.DispId(4)]
+        public virtual extern short command { get; set; }
+        
+        [System.Runtime.InteropServices.DispId(5)]
+        public virtual extern int password { get; set; }
+        
+        [System.Runtime.InteropServices.DispId(6)]
+        public virtual extern int result { get; set; }
+        
+        [System.Runtime.InteropServices.DispId(7)]
+        public virtual extern string memdata { get; set; }
+        
         // Methods
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(8)]

@@ -56,9 +56,7 @@ namespace UMHCONTROLLib
         
         public void Dispose()
         {
-            this.Finalize();
-            // The cleanup has already run, so the finalizer is suppressed to keep it from running
-            // again.
+            // Nothing is held that a finalizer would release, so none is left to run.
             System.GC.SuppressFinalize(this);
         }
     }
