@@ -148,3 +148,11 @@ Module GLB
     End Function
 
 End Module
+
+''' <summary>
+''' The fibre types that MMode holds: single mode and multimode.
+''' </summary>
+Public Enum MeasMode
+    SM = 0
+    MM = 1
+End Enum

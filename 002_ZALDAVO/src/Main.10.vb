@@ -432,7 +432,7 @@ Partial Public Class Main
         Else
             fname = FileListBox1.Path & FileListBox1.FileName
         End If
-        PictureBox1.Image = Image.FromFile(fname)
+        PictureBox1.Image = Image.FromStream(IO.File.OpenRead(fname))
         fileName_noPath = FileListBox1.FileName
         ToolStripStatusLabel0.Text = My.Resources.LastSaved & " " & fname
     End Sub
@@ -457,7 +457,7 @@ Partial Public Class Main
         ' The image is loaded and then copied. A Bitmap built from a file keeps that file locked
         ' until it is disposed, so the copy lets the file be deleted or overwritten while it is on
         ' display.
-        Dim objBMP As New Bitmap(sFilename)
+        Dim objBMP As New Bitmap(IO.File.OpenRead(sFilename))
         ' This needs a non-Nothing image already in PictureBox1. btnIE_Click sets the logo, and
         ' ShowSavePics may replace it with a file-backed image, which is disposed here to release
         ' the file lock.

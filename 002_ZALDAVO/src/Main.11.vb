@@ -579,6 +579,8 @@ Partial Public Class Main
     End Sub
     Private Sub Zoom()
         PictureBox1.Visible = False
+        ' A new zoom gives a new zoomed frame to save.
+        bSaveZoom = False
         ' The control grows by ZoomFactor and its origin resets to (0, 0). Example: 640x480 at
         ' ZoomFactor 1.5 becomes 960x720.
         lbl_FK.Width = GLB.pWidth * ZoomFactor

@@ -9,7 +9,7 @@ Partial Public Class Main
     'Zsize của MZA
     '-----------------------------------------------
 
-    Private Sub PictureBox3_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles PictureBox3.Paint
+    Private Sub PictureBox3_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles PictureBox3.Paint, PictureBox1.Paint
         Dim fnt1 As New Font("Arial", 14)
         Dim brsh1 As New SolidBrush(Color.OrangeRed)
         Dim texxx As PointF = New PointF()

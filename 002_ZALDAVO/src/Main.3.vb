@@ -5,8 +5,6 @@ Imports System.Security.Permissions
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-    Public Declare Function DeleteObject Lib "gdi32" (ByVal hObject As Integer) As Integer
-
     ''' <summary>
     ''' Finds the centre and the diameter Zsize from imed, treating pixels equal to 1 as edge
     ''' points. Each rejection sets GLB.ErrCode (31, 32, 35, 36 or 37) and falls back to FindC.

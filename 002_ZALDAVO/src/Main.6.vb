@@ -115,12 +115,12 @@ Partial Public Class Main
         Dim mpXY As Single
         Dim mpZoneS As String
         Dim Status_XY As String
+        ' One factor from the 640-pixel width scales both axes. Mouse X becomes the column yc
+        ' and mouse Y the row xc.
+        mpX = 640 / (PictureBox1.Width)
+        mpXY = eventArgs.X * mpX
+        mpY = eventArgs.Y * mpX
         If GLB.bCali And bMouse Then
-            ' One factor from the 640-pixel width scales both axes. Mouse X becomes the column yc
-            ' and mouse Y the row xc.
-            mpX = 640 / (PictureBox1.Width)
-            mpXY = eventArgs.X * mpX
-            mpY = eventArgs.Y * mpX
             xc = mpY
             xc0 = xc
             yc = mpXY
@@ -166,8 +166,8 @@ Partial Public Class Main
 
         Dim T As Double
         ' Timer counts seconds. This busy-waits on the calling thread.
-        T = Timer + mmsec * 0.001
-        Do Until (Timer >= T)
+        T = VB.Timer + mmsec * 0.001
+        Do Until (VB.Timer >= T)
             Try
             Catch ex As Exception
 

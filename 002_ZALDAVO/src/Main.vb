@@ -42,7 +42,7 @@ Partial Public Class Main
         ExactSpelling:=True, CharSet:=CharSet.Ansi, _
         SetLastError:=True)> _
     Public Shared Function DeleteObject(ByVal hObject As _
-        Integer) As Integer
+        IntPtr) As Integer
     End Function
 
     Private deviceNumber As Integer  'VC_Camera
@@ -59,13 +59,11 @@ Partial Public Class Main
     Public xc, yc As Integer 'center in x, y pixels
     Public xc1, yc1 As Integer 'center in x, y pixels
     Dim rc As Integer 'center radia in pixels
-    Dim yc0 As Integer
     Dim rc0 As Integer 'saving xc1,yc1,rc, so not changed during multiple snapshots
-    Dim imax As Integer
     Dim AfterBmp As Bitmap
     Dim SaveBmp As Bitmap
     Dim ZoomImage As Image
-    Dim HDL As Integer
+    Dim HDL As IntPtr
 
     ' for particle count
     Dim pCount As Integer
