@@ -1,0 +1,100 @@
+''' <summary>Freeze and Live, locating the fibre, the zone and ring overlays, manual centring and calibration.</summary>
+Public Class LocateTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Finish()
+    End Sub
+
+    <Fact>
+    Public Sub FreezeLocatesTheFibreAndLiveReturnsToVideo()
+        Dim window = Start(ProbeShowing("01_clean.png"))
+        Press(window.btnLive)
+        Assert.True(window.PictureBox1.Visible)
+        Assert.InRange(window.xc, 233, 239)
+        Assert.InRange(window.yc, 319, 325)
+        Assert.InRange(CInt(Field(window, "Zsize")), 195, 205)
+        Assert.Equal(0, GLB.ErrCode)
+        Assert.Equal(Global.ZALDAVO.My.Resources.Liv, window.btnLive.Text)
+        Assert.Equal(Global.ZALDAVO.My.Resources.ManualZone, GLB.fileName_noPath)
+        ' The red zone circle is drawn round the fibre, through the cladding's edge.
+        Dim shown = CType(window.PictureBox1.Image, Bitmap)
+        Assert.Equal(Color.Red.ToArgb(), shown.GetPixel(window.yc, window.xc - 100).ToArgb())
+        Press(window.btnLive)
+        Assert.False(window.PictureBox1.Visible)
+        Assert.Equal(Global.ZALDAVO.My.Resources.Frozen, window.btnLive.Text)
+    End Sub
+
+    <Fact>
+    Public Sub FramesWithoutAFibreFallBackWithTheirErrorCodes()
+        Dim probe = NewFolder()
+        Plain(probe, 128)
+        Dim window = Start(probe)
+        Press(window.btnLive)
+        Assert.Equal(31, GLB.ErrCode)
+        Assert.Equal(180, CInt(Field(window, "Zsize")))
+        ' The next frame starts without the old error: a fibre found clears it.
+        Press(window.btnLive)
+        File.Delete(Path.Combine(probe, "plain.png"))
+        File.Copy(Path.Combine(SampleFrames, "01_clean.png"), Path.Combine(probe, "clean.png"))
+        window.lbl_FK.Start()
+        Press(window.btnLive)
+        Assert.Equal(0, GLB.ErrCode)
+    End Sub
+
+    <Fact>
+    Public Sub RingOverlayArrowsAndSizeSliderMoveTheZones()
+        Dim window = Start(ProbeShowing("01_clean.png"))
+        Key(window, Keys.F11)
+        Dim xc = window.xc, yc = window.yc, size = CInt(Field(window, "Zsize"))
+        Press(window.btnRing)
+        Assert.Equal(Global.ZALDAVO.My.Resources.Ring, window.btnRing.Text)
+        Assert.Equal(Color.Blue.ToArgb(), CType(window.PictureBox1.Image, Bitmap).GetPixel(window.yc, window.xc - size).ToArgb())
+        Press(window.btnUp)
+        Press(window.btnLeft)
+        Assert.Equal(xc - 1, window.xc)
+        Assert.Equal(yc - 1, window.yc)
+        ' Held down, an arrow keeps moving the centre.
+        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window.btnDown, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
+        Pump(700)
+        GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window.btnDown, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
+        Assert.True(window.xc > xc + 1)
+        window.GTrackBar_MZA.Value = 10
+        Assert.Equal(size + 10, CInt(Field(window, "Zsize")))
+        Press(window.btnReset)
+        Assert.Equal(size, CInt(Field(window, "Zsize")))
+    End Sub
+
+    <Fact>
+    Public Sub ManualCalibrationMovesTheCentreByMouseUntilItsExit()
+        Dim window = Start(ProbeShowing("01_clean.png"))
+        Key(window, Keys.F11)
+        Assert.True(GLB.bCali)
+        Assert.True(window.GroupBox_MZA.Visible)
+        Dim mouse As New MouseEventArgs(MouseButtons.Left, 1, window.PictureBox1.Width \ 4, window.PictureBox1.Height \ 4, 0)
+        For Each handler In {"OnMouseDown", "OnMouseMove", "OnMouseUp"}
+            GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window.PictureBox1, {mouse})
+        Next
+        Assert.Equal(160, window.yc)
+        Assert.Equal(120, window.xc)
+        Press(window.btnExit2Live)
+        Assert.False(GLB.bCali)
+        Assert.False(window.GroupBox_MZA.Visible)
+        Assert.False(window.PictureBox1.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub CaptureButtonWithItsBoxOffFreezesAFrameThatAnalyzeAccepts()
+        Dim window = Start(ProbeShowing("01_clean.png"))
+        GLB.bDog = True
+        window.RB_Frozen.Checked = True
+        Press(window.btnAnalyze)
+        Assert.Equal("Please Freeze Image before Analyze", Shown.Last())
+        Key(window, Keys.F11)
+        Press(window.btnCap)
+        Assert.True(GLB.ImageFroze)
+        Press(window.btnAnalyze)
+        Assert.True(Global.ZALDAVO.My.MyProject.Forms.Form6.Visible)
+        Assert.Equal(Global.ZALDAVO.My.Resources.PASS, Global.ZALDAVO.My.MyProject.Forms.Form6.PF.Text)
+    End Sub
+End Class
