@@ -42,7 +42,8 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
             End Get
         End Property
 
-        Public Overrides Sub Refresh()
+        ''' <summary>Reads the folder again when the program asks (not when Windows Forms repaints).</summary>
+        Public Shadows Sub Refresh()
             ReadFolder()
             MyBase.Refresh()
         End Sub

@@ -15,7 +15,9 @@ for tests in tests/*/bin/Release/net48/*.Tests.exe tests/*/bin/Release/net48/*.T
     xml=$dir/results.xml
     rm -f "$xml"
     if [ -n "${DISPLAY:-}" ]; then x=(); else x=(xvfb-run -a); fi
-    (cd "$dir" && timeout 1800 "${x[@]}" mono xunit.console.exe "$(basename "$tests")" -noappdomain -parallel none -xml results.xml)
+    # The program's settings and Documents folder start empty: HOME is a new folder.
+    home=$(mktemp -d)
+    (cd "$dir" && HOME=$home timeout 1800 "${x[@]}" mono xunit.console.exe "$(basename "$tests")" -noappdomain -parallel none -xml results.xml)
     if [ -f "$xml" ]; then
         passed=$((passed + $(grep -o 'passed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
         failed=$((failed + $(grep -o 'failed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
