@@ -908,7 +908,12 @@ L0:
     End Sub
 
     Private Sub btnUserGuide_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUserGuide.Click
-        Process.Start(AppPath & "\ConnectorViewPlusRevD.pdf")
+        ' Off Windows, Process.Start does not hand a document to a viewer: the desktop's opener does.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & Path.Combine(AppPath, "ConnectorViewPlusRevD.pdf") & """")
+        Else
+            Process.Start(AppPath & "\ConnectorViewPlusRevD.pdf")
+        End If
     End Sub
 
     ''' <summary>
