@@ -2,11 +2,7 @@ Imports R = ZALDAVO.My.Resources.Resources
 
 ''' <summary>The Image Explorer: browsing, showing, deleting and leaving.</summary>
 Public Class ExplorerTests
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Finish()
-    End Sub
+    Inherits ProgramTests
 
     ''' <summary>Saves the probe's frames as the first three images, each in a colour of its own.</summary>
     Private Function StartWithThreeImages() As Main

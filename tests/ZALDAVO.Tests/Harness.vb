@@ -129,6 +129,18 @@ Public Module Harness
         Pump(50)
     End Sub
 
+    ''' <summary>Sends the target a mouse event (OnMouseDown, OnMouseMove, OnMouseUp) at (x, y).</summary>
+    Public Sub Mouse(ByVal target As Control, ByVal handler As String, Optional ByVal x As Integer = 1, Optional ByVal y As Integer = 1)
+        GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+    End Sub
+
+    ''' <summary>Holds the mouse button down on a control for a while.</summary>
+    Public Sub Hold(ByVal target As Control, ByVal milliseconds As Integer)
+        Mouse(target, "OnMouseDown")
+        Pump(milliseconds)
+        Mouse(target, "OnMouseUp")
+    End Sub
+
     ''' <summary>Presses a key on a window with KeyPreview.</summary>
     Public Sub Key(ByVal window As Form, ByVal pressed As Keys)
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(window, {New KeyEventArgs(pressed)})
@@ -140,6 +152,22 @@ Public Module Harness
         Return GetType(Main).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(window)
     End Function
 End Module
+
+''' <summary>A test of the program: each closes the program's windows when done.</summary>
+Public MustInherit Class ProgramTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Finish()
+    End Sub
+
+    ''' <summary>The results window.</summary>
+    Protected ReadOnly Property Results As Form6
+        Get
+            Return Global.ZALDAVO.My.MyProject.Forms.Form6
+        End Get
+    End Property
+End Class
 
 ''' <summary>Frames made by the tests themselves from the sample frames.</summary>
 Public Module Frames

@@ -1,10 +1,6 @@
 ''' <summary>Freeze and Live, locating the fibre, the zone and ring overlays, manual centring and calibration.</summary>
 Public Class LocateTests
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Finish()
-    End Sub
+    Inherits ProgramTests
 
     <Fact>
     Public Sub FreezeLocatesTheFibreAndLiveReturnsToVideo()
@@ -55,9 +51,7 @@ Public Class LocateTests
         Assert.Equal(xc - 1, window.xc)
         Assert.Equal(yc - 1, window.yc)
         ' Held down, an arrow keeps moving the centre.
-        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window.btnDown, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
-        Pump(700)
-        GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window.btnDown, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
+        Hold(window.btnDown, 700)
         Assert.True(window.xc > xc + 1)
         window.GTrackBar_MZA.Value = 10
         Assert.Equal(size + 10, CInt(Field(window, "Zsize")))
@@ -71,9 +65,8 @@ Public Class LocateTests
         Key(window, Keys.F11)
         Assert.True(GLB.bCali)
         Assert.True(window.GroupBox_MZA.Visible)
-        Dim mouse As New MouseEventArgs(MouseButtons.Left, 1, window.PictureBox1.Width \ 4, window.PictureBox1.Height \ 4, 0)
         For Each handler In {"OnMouseDown", "OnMouseMove", "OnMouseUp"}
-            GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window.PictureBox1, {mouse})
+            Mouse(window.PictureBox1, handler, window.PictureBox1.Width \ 4, window.PictureBox1.Height \ 4)
         Next
         Assert.Equal(160, window.yc)
         Assert.Equal(120, window.xc)

@@ -1,11 +1,6 @@
 ''' <summary>Options, Notes, the focus bar, digital zoom and the mode radios.</summary>
 Public Class OptionsTests
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Environment.SetEnvironmentVariable("PROBE_NAME", Nothing)
-        Finish()
-    End Sub
+    Inherits ProgramTests
 
     Private ReadOnly Property Dialog As Options
         Get
@@ -71,6 +66,7 @@ Public Class OptionsTests
     Public Sub VimicroFormatsSwitchTheViewAndWideViewCapturesInTwoSteps()
         Environment.SetEnvironmentVariable("PROBE_NAME", "Vimicro USB Camera")
         Dim window = Start(ProbeShowing("01_clean.png"))
+        Environment.SetEnvironmentVariable("PROBE_NAME", Nothing)
         Assert.True(GLB.bCMOS)
         Dialog.Show()
         Dialog.Timer_Dog.Enabled = False
@@ -148,9 +144,7 @@ Public Class OptionsTests
         Assert.True(window.btnZoomLeft.Enabled)
         Press(window.btnZoomRight)
         Assert.Equal(1, window.lbl_FK.Left)
-        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window.btnZoomDown, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
-        Pump(700)
-        GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window.btnZoomDown, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
+        Hold(window.btnZoomDown, 700)
         Assert.True(window.lbl_FK.Top >= 4)
         Press(window.btnCenter)
         Assert.Equal(New Point(-317, -213), window.lbl_FK.Location)

@@ -2,11 +2,7 @@ Imports R = ZALDAVO.My.Resources.Resources
 
 ''' <summary>The start, the probe coming and going, and what a restart keeps.</summary>
 Public Class StartTests
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Finish()
-    End Sub
+    Inherits ProgramTests
 
     <Fact>
     Public Sub StartsWithLiveVideoAndTheDongleRefused()
