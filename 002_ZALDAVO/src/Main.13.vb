@@ -73,7 +73,8 @@ Partial Public Class Main
     ''' </summary>
     Private Sub ShowNoProbe()
         fileName_noPath = My.Resources.NoProbe1
-        PictureBox3.Image = My.Resources.TELE0001
+        ' A copy: Mono does not paint the resource's own bitmap on the screen.
+        PictureBox3.Image = New Bitmap(My.Resources.TELE0001)
         PictureBox3.Visible = True
         PictureBox3.BringToFront()
         GroupBox_Main.Visible = False

@@ -90,6 +90,7 @@ Partial Public Class Main
         Form6.BringToFront()
         If Form6.lbFName.Text <> "" Then fileName_noPath = Form6.lbFName.Text
         SaveSummary()
+        ToolStripStatusLabel0.Text = Form6.PF.Text
         Me.Cursor = Cursors.Default
     End Sub
 
