@@ -403,7 +403,8 @@ L0:
             Main.btnNotes.Enabled = False
         Else
             AnalysisReportFormat = 1
-            Main.btnNotes.Enabled = True
+            ' Notes stay behind the dongle, as CheckDog1 leaves them.
+            Main.btnNotes.Enabled = bDog
         End If
 
         ' Zones and HLite change only when the display box differs from its state at load.
@@ -420,7 +421,7 @@ L0:
                 Main.RB_Live.Enabled = True
                 Main.RB_Live.Checked = True
                 Main.RB_Frozen.Enabled = True
-                Main.btnNotes.Enabled = True
+                Main.btnNotes.Enabled = bDog
                 HLite = 1
             End If
         End If

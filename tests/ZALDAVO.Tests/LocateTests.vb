@@ -29,6 +29,21 @@ Public Class LocateTests
         Press(window.btnLive)
         Assert.Equal(31, GLB.ErrCode)
         Assert.Equal(180, CInt(Field(window, "Zsize")))
+        ' Edges everywhere: too dirty to find the fibre.
+        Dim noise As New Random(1)
+        Using frame As New Bitmap(640, 480)
+            For x = 0 To 639
+                For y = 0 To 479
+                    Dim grey = noise.Next(256)
+                    frame.SetPixel(x, y, Color.FromArgb(grey, grey, grey))
+                Next
+            Next
+            frame.Save(Path.Combine(probe, "plain.png"), Imaging.ImageFormat.Png)
+        End Using
+        window.lbl_FK.Start()
+        Press(window.btnLive)
+        Press(window.btnLive)
+        Assert.Equal(32, GLB.ErrCode)
         ' The next frame starts without the old error: a fibre found clears it.
         Press(window.btnLive)
         File.Delete(Path.Combine(probe, "plain.png"))

@@ -42,6 +42,14 @@ Public Class OptionsTests
     Public Sub ChoicesReachTheRestOfTheProgram()
         Dim window = Start(ProbeShowing("01_clean.png"))
         Dialog.Show()
+        Dialog.RBExtendR.Checked = True
+        Press(Dialog.btnOK)
+        Assert.False(window.btnNotes.Enabled)
+        GLB.bDog = True
+        Dialog.Show()
+        Dialog.Timer_Dog.Enabled = False
+        Dialog.CheckBoxFB.Checked = True
+        Dialog.chSum.Checked = True
         Dialog.RadioButton3.Checked = True
         Dialog.txtBase.Text = "Face"
         Dialog.txtSN.Text = "0007"
@@ -50,6 +58,8 @@ Public Class OptionsTests
         Dialog.RBExtendR.Checked = True
         Press(Dialog.btnOK)
         Assert.True(window.btnNotes.Enabled)
+        Assert.True(window.PBar1.Visible)
+        Assert.True(window.bSummary)
         Assert.Equal(GLB.filePath & "\Log.xls", window.sumFile)
         Key(window, Keys.F10)
         Assert.True(File.Exists(Path.Combine(GLB.filePath, "Face0007.png")))
