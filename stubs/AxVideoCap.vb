@@ -140,7 +140,8 @@ Namespace Global.AxVIDEOCAPLib
 
         Protected Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)
             MyBase.OnMouseMove(e)
-            RaiseEvent MouseMoveEvent(Me, New _DVideoCapEvents_MouseMoveEvent(CShort(e.Button), 0, e.X, e.Y))
+            ' The control's buttons are 1 (left), 2 (right) and 4 (middle): MouseButtons' bits 20 to 22.
+            RaiseEvent MouseMoveEvent(Me, New _DVideoCapEvents_MouseMoveEvent(CShort(CInt(e.Button) >> 20), 0, e.X, e.Y))
         End Sub
 
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)

@@ -129,6 +129,25 @@ Public Module Harness
         Pump(50)
     End Sub
 
+    ''' <summary>
+    ''' Clicks a control on show, as a user does with the mouse: the control itself must be what
+    ''' lies under the mouse at its middle, not hidden nor covered by another, and enabled.
+    ''' </summary>
+    Public Sub ClickOnShow(ByVal target As Control)
+        Dim window = target.FindForm()
+        Dim middle = target.PointToScreen(New Point(target.Width \ 2, target.Height \ 2))
+        Dim under As Control = window
+        Do
+            Dim child = under.GetChildAtPoint(under.PointToClient(middle), GetChildAtPointSkip.Invisible)
+            If child Is Nothing Then Exit Do
+            under = child
+        Loop
+        Assert.True(window.Visible)
+        Assert.Same(target, under)
+        Assert.True(target.Enabled)
+        Press(target)
+    End Sub
+
     ''' <summary>Sends the target a mouse event (OnMouseDown, OnMouseMove, OnMouseUp) at (x, y).</summary>
     Public Sub Mouse(ByVal target As Control, ByVal handler As String, Optional ByVal x As Integer = 1, Optional ByVal y As Integer = 1)
         GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})

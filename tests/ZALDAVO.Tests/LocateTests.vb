@@ -95,14 +95,21 @@ Public Class LocateTests
     Public Sub CaptureButtonWithItsBoxOffFreezesAFrameThatAnalyzeAccepts()
         Dim window = Start(ProbeShowing("01_clean.png"))
         GLB.bDog = True
-        window.RB_Frozen.Checked = True
-        Press(window.btnAnalyze)
+        ClickOnShow(window.RB_Frozen)
+        ClickOnShow(window.btnAnalyze)
         Assert.Equal("Please Freeze Image before Analyze", Shown.Last())
+        ' Calibrate: the centre dragged a little off the fibre's, then Capture and Analyze, which
+        ' keeps that centre: the cladding's edge then falls in the zones and fails.
         Key(window, Keys.F11)
-        Press(window.btnCap)
+        For Each handler In {"OnMouseDown", "OnMouseMove", "OnMouseUp"}
+            Mouse(window.PictureBox1, handler, 326, 240)
+        Next
+        ClickOnShow(window.btnCap)
         Assert.True(GLB.ImageFroze)
-        Press(window.btnAnalyze)
+        ClickOnShow(window.btnAnalyze)
         Assert.True(Global.ZALDAVO.My.MyProject.Forms.Form6.Visible)
-        Assert.Equal(Global.ZALDAVO.My.Resources.PASS, Global.ZALDAVO.My.MyProject.Forms.Form6.PF.Text)
+        Assert.Equal(Global.ZALDAVO.My.Resources.FAIL, Global.ZALDAVO.My.MyProject.Forms.Form6.PF.Text)
+        Assert.Equal(326, window.yc)
+        Assert.Equal(240, window.xc)
     End Sub
 End Class
