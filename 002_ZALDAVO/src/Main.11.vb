@@ -376,11 +376,8 @@ Partial Public Class Main
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        ' F10 runs at most once while bSave stays True.
-        If Not bSave Then
-            F10()
-            bSave = True
-        End If
+        ' F10 saves a frozen or analysed picture once, and each live frame.
+        F10()
     End Sub
 
     Private Sub RB_Frozen_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_Frozen.CheckedChanged

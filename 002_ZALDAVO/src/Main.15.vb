@@ -18,11 +18,11 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Saves the picture on show, once per frame: the analysed one while the results window is
-    ''' open, else the frozen one, else the probe's frame.
+    ''' Saves the picture on show: the analysed one while the results window is open, else the
+    ''' frozen one, each once only; else the probe's live frame, new at each Save.
     ''' </summary>
     Public Sub F10()
-        If bSave Then Exit Sub
+        If bSave And (Form6.Visible Or PictureBox1.Visible) Then Exit Sub
         If Form6.Visible Then
             SaveNextImage(Form6.PictureBox1.Image)
         ElseIf PictureBox1.Visible Then
@@ -33,6 +33,7 @@ Partial Public Class Main
                 SaveNextImage(frame)
             End Using
             DeleteObject(HDL)
+            Exit Sub
         End If
         bSave = True
     End Sub
