@@ -160,6 +160,13 @@ Public Module Harness
         Mouse(target, "OnMouseUp")
     End Sub
 
+    ''' <summary>Presses the mouse button on a control, moves to (x, y) and lets go there.</summary>
+    Public Sub Drag(ByVal target As Control, ByVal x As Integer, ByVal y As Integer)
+        For Each handler In {"OnMouseDown", "OnMouseMove", "OnMouseUp"}
+            Mouse(target, handler, x, y)
+        Next
+    End Sub
+
     ''' <summary>Presses a key on a window with KeyPreview.</summary>
     Public Sub Key(ByVal window As Form, ByVal pressed As Keys)
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(window, {New KeyEventArgs(pressed)})

@@ -80,9 +80,7 @@ Public Class LocateTests
         Key(window, Keys.F11)
         Assert.True(GLB.bCali)
         Assert.True(window.GroupBox_MZA.Visible)
-        For Each handler In {"OnMouseDown", "OnMouseMove", "OnMouseUp"}
-            Mouse(window.PictureBox1, handler, window.PictureBox1.Width \ 4, window.PictureBox1.Height \ 4)
-        Next
+        Drag(window.PictureBox1, window.PictureBox1.Width \ 4, window.PictureBox1.Height \ 4)
         Assert.Equal(160, window.yc)
         Assert.Equal(120, window.xc)
         Press(window.btnExit2Live)
@@ -101,9 +99,7 @@ Public Class LocateTests
         ' Calibrate: the centre dragged a little off the fibre's, then Capture and Analyze, which
         ' keeps that centre: the cladding's edge then falls in the zones and fails.
         Key(window, Keys.F11)
-        For Each handler In {"OnMouseDown", "OnMouseMove", "OnMouseUp"}
-            Mouse(window.PictureBox1, handler, 326, 240)
-        Next
+        Drag(window.PictureBox1, 326, 240)
         ClickOnShow(window.btnCap)
         Assert.True(GLB.ImageFroze)
         ClickOnShow(window.btnAnalyze)
