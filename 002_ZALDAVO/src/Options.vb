@@ -65,8 +65,10 @@ Public Class Options
         ' Pairs with Options_Load, which stops Main.Timer1 and starts the key check.
         Timer_Dog.Enabled = False
         Main.Timer1.Enabled = True
-        ' The criteria window that Options owns closes with it, so that Criteria opens a new one.
-        fmCri.Close()
+        ' The criteria window that Options owns closes with it, as on .NET, so that Criteria opens a new one.
+        For Each owned In OwnedForms
+            owned.Close()
+        Next
 
     End Sub
 
