@@ -3,6 +3,7 @@ using System.Diagnostics;
 using System.IO;
 using System.Linq;
 using System.Reflection;
+using System.Security.Cryptography.X509Certificates;
 using System.Windows.Forms;
 using Xunit;
 
@@ -28,17 +29,44 @@ namespace CVPlusAutoUpdate.Tests {
             File.Delete(startedMark);
         }
 
-        /// <summary>Puts "version|installer" and the updater (this test program) where AutoUpdate looks for them.</summary>
-        void Publish(string assemblyName, string version) {
+        /// <summary>
+        /// Puts "version|installer" and the updater (this test program) where AutoUpdate looks for
+        /// them, the updater signed by a publisher whose root this user trusts unless signed is false.
+        /// </summary>
+        void Publish(string assemblyName, string version, bool signed = true) {
             string folder = Path.Combine(remote, assemblyName);
             Directory.CreateDirectory(folder);
             File.WriteAllText(Path.Combine(folder, "CVPlusupdate.dat"), version + "|setup.msi");
             File.Copy(Assembly.GetExecutingAssembly().Location, Path.Combine(folder, "CVPlusAutoUpdate.exe"));
+            if (signed) Run(Keys, "signcode", "-spc publisher.spc -v publisher.pvk \"" + Path.Combine(folder, "CVPlusAutoUpdate.exe") + "\"");
+        }
+
+        /// <summary>A publisher's key and certificate, made once, issued by a root added to this user's trusted roots.</summary>
+        static readonly string Keys = MakeKeys();
+
+        static string MakeKeys() {
+            string keys = Path.Combine(Path.GetTempPath(), "cvplus-keys-" + Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(keys);
+            Run(keys, "makecert", "-r -n \"CN=Test Root\" -sv root.pvk root.cer");
+            Run(keys, "makecert", "-n \"CN=Test Publisher\" -iv root.pvk -ic root.cer -sv publisher.pvk publisher.cer");
+            Run(keys, "cert2spc", "publisher.cer publisher.spc");
+            var roots = new X509Store(StoreName.Root, StoreLocation.CurrentUser);
+            roots.Open(OpenFlags.ReadWrite);
+            roots.Add(new X509Certificate2(Path.Combine(keys, "root.cer")));
+            roots.Close();
+            return keys;
+        }
+
+        static void Run(string folder, string tool, string arguments) {
+            var run = Process.Start(new ProcessStartInfo(tool, arguments) { WorkingDirectory = folder, UseShellExecute = false, RedirectStandardOutput = true });
+            run.StandardOutput.ReadToEnd();
+            run.WaitForExit();
+            Assert.Equal(0, run.ExitCode);
         }
 
         static string Entry => Assembly.GetEntryAssembly().GetName().Name;
 
-        /// <summary>Runs AutoUpdate, answering its message box with the button captioned answer; returns the box's text.</summary>
+        /// <summary>Runs AutoUpdate, answering its message boxes with the button captioned answer (else the first); returns the last box's text.</summary>
         static string Answering(string answer, string remotePath, out bool closeForUpdate) {
             string shown = null;
             var timer = new Timer { Interval = 50 };
@@ -46,7 +74,7 @@ namespace CVPlusAutoUpdate.Tests {
                 foreach (Form box in Application.OpenForms.Cast<Form>().ToArray()) {
                     if (box.GetType().Name != "MessageBoxForm") continue;
                     shown = (string)box.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(box);
-                    box.Controls.OfType<Button>().First(b => b.Text == answer).PerformClick();
+                    (box.Controls.OfType<Button>().FirstOrDefault(b => b.Text == answer) ?? box.Controls.OfType<Button>().First()).PerformClick();
                 }
             };
             timer.Start();
@@ -79,9 +107,19 @@ namespace CVPlusAutoUpdate.Tests {
         }
 
         [Fact]
+        public void NewerUnsignedUpdaterIsNotRun() {
+            Publish(Entry, "99.0", signed: false);
+            Assert.Contains("not signed by a trusted publisher", Answering("Yes", remote, out bool close));
+            Assert.False(File.Exists(downloaded));
+            System.Threading.Thread.Sleep(1000);
+            Assert.False(File.Exists(startedMark));
+        }
+
+        [Fact]
         public void NewerVersionDeclinedDownloadsNothing() {
-            Publish(Entry, "99.0");
-            Answering("No", remote, out bool close);
+            // Newer as a version, though "10.0" sorts before this runner's "2.9.3" as text.
+            Publish(Entry, "10.0");
+            Assert.Contains("Do you want to upgrade?", Answering("No", remote, out bool close));
             Assert.False(close);
             Assert.False(File.Exists(downloaded));
         }
