@@ -71,10 +71,10 @@ Public Class BitmapBytes
             End If
 
         Catch ex As Exception
-            Return
+            Throw
         Finally
             If Not (bm Is Nothing) Then
-                bm.UnlockBits(MyBitmapData)
+                If Not (MyBitmapData Is Nothing) Then bm.UnlockBits(MyBitmapData)
                 bm.Dispose()
             End If
         End Try

@@ -27,6 +27,7 @@ Partial Public Class Main
             ' Example: yc=300 and xc=250 copy a 640x480 window of sImage starting at (280, 260).
             Dim rectSource = New RectangleF(320 - (320 - yc) * 2, 240 - (240 - xc) * 2, 640, 480)
             gc.DrawImage(sImage, rectDest, rectSource, GraphicsUnit.Pixel)
+            gc.Dispose()
             PictureBox3.Image = ccc
             GLB.oImage = PictureBox3.Image
             oImage1 = GLB.oImage
@@ -457,6 +458,7 @@ Partial Public Class Main
                 Else
                     MsgBox("You have exceeded the Quota")
                     DeleteImageFile()
+                    delfile(FileToBeDelNo) = fname
 
                 End If
                 FileListBox1.Items.RemoveAt(intSelectedIndex)
@@ -619,6 +621,7 @@ Partial Public Class Main
                 Dim bmp As New Bitmap(640, 480)
                 Dim g As Graphics = Graphics.FromImage(bmp)
                 g.DrawImage(ZoomImage, 0, 0, 640, 480)
+                g.Dispose()
                 PictureBox1.Image = bmp
                 ' cc starts as the whole scaled snapshot, and the crop is drawn over it.
                 Dim cc As Bitmap = New Bitmap(PictureBox1.Image)
@@ -631,6 +634,7 @@ Partial Public Class Main
                 ' width of viWidth/2.
                 Dim rectSource = New RectangleF(Math.Abs(GLB.vLeft) * GLB.SaveRatio / ZoomFactor, Math.Abs(GLB.vTop) * GLB.SaveRatio / ZoomFactor, viWidth * GLB.SaveRatio / ZoomFactor, viHeight * GLB.SaveRatio / ZoomFactor)
                 g1.DrawImage(ZoomImage, rectDest, rectSource, GraphicsUnit.Pixel)
+                g1.Dispose()
                 PictureBox1.Image = cc
             Else
                 PictureBox1.Image = ZoomImage

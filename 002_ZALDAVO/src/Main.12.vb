@@ -19,6 +19,8 @@ Partial Public Class Main
             texxx.Y = 10
             e.Graphics.DrawString(fileName_noPath, fnt1, brsh1, texxx)
         End If
+        fnt1.Dispose()
+        brsh1.Dispose()
     End Sub
     '<summary>
     'Dieu chinh toa do Zoom
@@ -80,15 +82,17 @@ Partial Public Class Main
     Public Sub ApplyMedianFilter(ByVal iff As Image)
         Dim TempSlt As Integer
         Dim col As Color
-        Dim TempVt(9) As Integer
-        ' Works on a new Bitmap copy, so the image passed in is not modified.
+        Dim TempVt(8) As Integer
+        ' Works on a new Bitmap copy, so the image passed in is not modified. The filtered pixels
+        ' go to a second copy, so every pixel is filtered from unfiltered neighbours.
         Dim TempBit As New Bitmap(iff)
+        Dim OutBit As New Bitmap(iff)
         Dim x As Integer
         Dim y As Integer
-        For x = 0 To TempBit.Width - 2
-            For y = 0 To TempBit.Height - 2
-                ' A neighbour outside the image counts as 0, which pulls values down along the top
-                ' and left edges.
+        For x = 0 To TempBit.Width - 1
+            For y = 0 To TempBit.Height - 1
+                ' A neighbour outside the image counts as 0, which pulls values down along the
+                ' edges.
                 If (x - 1 >= 0) And (y - 1 >= 0) Then
                     col = TempBit.GetPixel(x - 1, y - 1)
                     TempVt(0) = col.R
@@ -143,10 +147,11 @@ Partial Public Class Main
                 ' value becomes the new pixel.
                 Array.Sort(TempVt)
                 TempSlt = TempVt(4)
-                TempBit.SetPixel(x, y, Color.FromArgb(TempSlt, TempSlt, TempSlt))
+                OutBit.SetPixel(x, y, Color.FromArgb(TempSlt, TempSlt, TempSlt))
             Next
         Next
-        PictureBox1.Image = TempBit
+        TempBit.Dispose()
+        PictureBox1.Image = OutBit
     End Sub
     
     Private Sub Main_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown

@@ -371,8 +371,8 @@ Lab312:
                     it = 0
                     For n = rc - 5 To rc
                         For m = 1 To 180 '弧度
-                            x = j + Math.Round(n * Math.Sin(m / 360))
-                            y = i + Math.Round(n * Math.Cos(m / 360))
+                            x = j + Math.Round(n * Math.Sin(2 * Math.PI * m / 180))
+                            y = i + Math.Round(n * Math.Cos(2 * Math.PI * m / 180))
                             If x > 0 And y > 0 And x < 480 And y < 640 Then it = it + imed0(x, y)
                         Next
                     Next
@@ -585,6 +585,8 @@ Lab312:
         ' Rectangle x takes Yc and y takes Xc: throughout, xc is the image row (0..479) and yc the
         ' column (0..639), matching imed(row, column).
         MyTempGraphics.DrawEllipse(myPen, Yc - d, Xc - d, 2 * d, 2 * d)
+        MyTempGraphics.Dispose()
+        myPen.Dispose()
         AfterBmp = MyTempBmp
         PictureBox1.Image = AfterBmp
         GLB.oImage = oImage1
@@ -596,6 +598,7 @@ Lab312:
         Dim bmpFromFile As New Bitmap(640, 480)
         Dim g As Graphics = Graphics.FromImage(bmpFromFile)
         g.DrawImage(sImage, 0, 0, 640, 480)
+        g.Dispose()
         ' PictureBox1 and PictureBox3 now share this one bitmap object.
         PictureBox1.Image = bmpFromFile
         PictureBox3.Image = bmpFromFile
@@ -640,6 +643,7 @@ Lab312:
                 GLB.oImage = PictureBox3.Image
             End If
         End If
+        g1.Dispose()
     End Sub
 
 

@@ -521,7 +521,7 @@ Partial Public Class Main
                                 ri = Math.Sqrt((cv - xc) * (cv - xc) + (ct - yc) * (ct - yc)) * Math.Cos(ti * Degree)
                                 cRtd = Theta / Degree + ti
                                 Rtd1 = Theta / Degree - ti
-                                If Rtd1 > 360 Then Rtd1 = Rtd1 - 360
+                                If cRtd > 360 Then cRtd = cRtd - 360
                                 If ri > -1 And ri < 200 And cRtd > 0 And Rtd1 > 0 And cRtd < 360 And Rtd1 < 360 Then
                                     ThetaR(cRtd, ri) = ThetaR(cRtd, ri) + 1
                                     ThetaR(Rtd1, ri) = ThetaR(Rtd1, ri) + 1

@@ -162,7 +162,7 @@ N:          rc = Zsize / 2 '資料繪圖面有可能異動
                 If iZSD(L, 1) = 2 Then
                     If DDD > 1 And DDD < 2 Then BSD(0) += 1
                     If DDD >= 2 And DDD <= 5 Then BSD(2) += 1 : iZSD(L, 3) = 1  '报kr小
-                    If DDD >= 5 Then BSD(3) += 1 : iZSD(L, 3) = 1  '报kr大   
+                    If DDD > 5 Then BSD(3) += 1 : iZSD(L, 3) = 1  '报kr大   
                 End If
                 If iZSD(L, 1) = 3 Then
                     If DDD > 1 And DDD < 10 Then DSD(0) += 1
@@ -269,6 +269,8 @@ N:          rc = Zsize / 2 '資料繪圖面有可能異動
                 Else
                     pGraph.DrawLine(penDraw1, Scra(L, 4), Scra(L, 5), Scra(L, 6), Scra(L, 7)) '浅蓝色
                 End If
+                penDraw1.Dispose()
+                penDraw2.Dispose()
             Next
 
             ' Only pixels that are 0 in the source and belong to a defect with diameter above 1
@@ -293,6 +295,8 @@ N:          rc = Zsize / 2 '資料繪圖面有可能異動
                 Next
             Next
         End If
+        pGraph.Dispose()
+        gPen.Dispose()
         ' The same Bitmap goes to two picture boxes, so disposing either image affects both.
         AfterBmp = pBmp
         Form6.PictureBox1.Image = AfterBmp

@@ -33,7 +33,7 @@ Partial Public Class Main
         If iP > 1000 Then
 
         Else
-            If x < 0 Or x >= 479 Or y < 0 Or y >= 639 Then
+            If x < 0 Or x > 479 Or y < 0 Or y > 639 Then
                 Return 0
             End If
             If imed0(x, y) = 1 Then

@@ -143,7 +143,8 @@ Partial Public Class Main
                MMode = "MM"
             End If
             Dim loc As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\Template.txt"
-            If System.IO.File.Exists(sumFile) = False Then
+            ' Without the template the log starts with no header; the writer below creates it.
+            If System.IO.File.Exists(sumFile) = False And System.IO.File.Exists(loc) Then
                System.IO.File.Copy(loc, sumFile)
             End If
             Dim objWriter As System.IO.StreamWriter

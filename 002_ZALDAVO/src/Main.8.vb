@@ -8,8 +8,10 @@ Partial Public Class Main
     End Sub
 
     Private Sub KillAllExcels()
+        ' Only the hidden instances, those without a window as this program starts them, are ended;
+        ' an Excel the user works in is left alone.
         For Each p As Process In Process.GetProcessesByName("EXCEL")
-            p.Kill()
+            If p.MainWindowHandle = IntPtr.Zero Then p.Kill()
         Next
     End Sub
 
@@ -39,8 +41,7 @@ Partial Public Class Main
                 End If
             End If
         Catch ex As Exception
-            ' A busy instance rejects the COM call, so every EXCEL process is ended and unsaved
-            ' work in any workbook is lost.
+            ' A busy instance rejects the COM call, so the hidden EXCEL processes are ended.
             If ex.Message.Contains("Call was rejected by callee") Then
                 KillAllExcels()
             ElseIf ex.Message.Contains("Cannot create ActiveX component.") Then

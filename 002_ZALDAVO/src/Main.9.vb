@@ -84,6 +84,7 @@ Partial Public Class Main
             If iCriteria(28) <> My.Resources.NoLimit Then .Range("M4").Font.ColorIndex = 3
             .Range("N4").Value = iCriteria(20)
             If iCriteria(20) <> My.Resources.NoLimit Then .Range("N4").Font.ColorIndex = 3
+            .Range("O4").Value = iCriteria(30)
             .Range("P4").Value = iCriteria(32)
             If iCriteria(32) <> My.Resources.NoLimit Then .Range("P4").Font.ColorIndex = 3
 
@@ -107,8 +108,9 @@ Partial Public Class Main
             If iCriteria(54) <> My.Resources.NoLimit Then .Range("M6").Font.ColorIndex = 3
             .Range("N6").Value = iCriteria(44)
             If iCriteria(44) <> My.Resources.NoLimit Then .Range("N6").Font.ColorIndex = 3
+            .Range("O6").Value = iCriteria(56)
             .Range("P6").Value = iCriteria(58)
-            If iCriteria(58) <> "No Limit" Then .Range("P6").Font.ColorIndex = 3
+            If iCriteria(58) <> My.Resources.NoLimit Then .Range("P6").Font.ColorIndex = 3
 
         End With
         ' ErrCode1 is reset first so an earlier failure is not reported again. Any exception from

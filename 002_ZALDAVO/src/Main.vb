@@ -30,7 +30,7 @@ Partial Public Class Main
         ExactSpelling:=True, CharSet:=CharSet.Ansi, _
         SetLastError:=True)> _
     Public Shared Function apiIsZoomed(ByVal hWnd As _
-        Long) As Long
+        IntPtr) As Integer
     End Function
 
     ''' <summary>

@@ -16,7 +16,7 @@ Public Class Options
     Private Original_txtfilePath As String
 
     ''' <summary>
-    ''' Set only by Apply. While False, FormClosing calls Reset.
+    ''' Set by Apply and by Zoom. While False, FormClosing calls Reset.
     ''' </summary>
     Private bSaveChanges As Boolean = False
 
@@ -45,11 +45,11 @@ Public Class Options
     Private original_checkboxwvC As Boolean
 
     ''' <summary>
-    ''' Rolls back unless Apply ran or zoom was chosen. btnZoom_Click sets bZoom so its pending
-    ''' state survives the close.
+    ''' Rolls back unless Apply ran or zoom was chosen. btnZoom_Click sets bSaveChanges so its
+    ''' pending state survives the close.
     ''' </summary>
     Private Sub Options_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If (bSaveChanges = False) And (bZoom = False) Then
+        If bSaveChanges = False Then
             Reset()
         End If
 
@@ -74,9 +74,9 @@ Public Class Options
 
     Private Sub Options_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim nFormat As Int32 = 0
-        ' Any error jumps to L0 and skips the rest, including the snapshot that Reset restores
-        ' from.
-        On Error GoTo L0
+        ' An error skips only its own statement, so the snapshot that Reset restores from is still
+        ' taken.
+        On Error Resume Next
 
         bSaveChanges = False
         Main.Timer1.Enabled = False
@@ -142,7 +142,7 @@ Public Class Options
                     ' manual adjust.
                     If b200 Then
                         CheckBoxWV.Checked = True
-                        btnZoom.Enabled = True
+                        btnZoom.Enabled = False
                         If Zones = 1 Then
                             CheckBoxDis.Checked = True
                         Else
@@ -154,7 +154,7 @@ Public Class Options
                     Else
                         CheckBoxDis.Enabled = False
                         chSum.Enabled = False
-                        btnZoom.Enabled = False
+                        btnZoom.Enabled = True
                         btnManualAdjust.Enabled = False
 
                     End If
@@ -492,7 +492,7 @@ L0:
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         'Cancel Clicked
         Reset()
-        ' Close raises FormClosing, which runs Reset again unless bZoom is set.
+        ' Close raises FormClosing, which runs Reset again.
         Me.Close()
     End Sub
 
@@ -679,7 +679,7 @@ L0:
     End Sub
 
     ''' <summary>
-    ''' Closes without Apply, so FormClosing rolls back unless bZoom is set.
+    ''' Closes without Apply, so FormClosing rolls back.
     ''' </summary>
     Private Sub btnManualAdjust_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnManualAdjust.Click
         Main.F11()
@@ -687,10 +687,11 @@ L0:
     End Sub
 
     ''' <summary>
-    ''' bZoom set here makes FormClosing skip Reset, so the dialog's pending format state stays in
-    ''' effect.
+    ''' bSaveChanges set here makes FormClosing skip Reset, so the dialog's pending format state
+    ''' stays in effect.
     ''' </summary>
     Private Sub btnZoom_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnZoom.Click
+        bSaveChanges = True
         bZoom = True
         Main.lbl_FK.VideoFormat = formatNumber
         Main.Z10C()

@@ -85,4 +85,24 @@ Public Class ExplorerTests
         ' The last remaining file is not offered for deletion.
         Assert.Equal(3, Shown.Where(Function(text) text.StartsWith("Are you sure")).Count())
     End Sub
+
+    <Fact>
+    Public Sub TheFileDeletedPastTheQuotaGoesToo()
+        Dim window = Start(ProbeShowing("01_clean.png"))
+        Using picture As New Bitmap(640, 480)
+            For number = 1 To 12
+                picture.Save(Path.Combine(GLB.filePath, "Image" & Format(number, "0000") & ".bmp"), Imaging.ImageFormat.Bmp)
+            Next
+        End Using
+        Press(window.btnIE)
+        Press(window.btnFilelist)
+        Answer("Yes")
+        For deleted = 1 To 11
+            Press(window.btnDelFile)
+        Next
+        Assert.Equal("You have exceeded the Quota", Shown.Last())
+        Key(window, Keys.Escape)
+        Press(window.btnIE)
+        Assert.Equal({Path.Combine(GLB.filePath, "Image0001.bmp")}, Directory.GetFiles(GLB.filePath, "*.bmp"))
+    End Sub
 End Class

@@ -34,8 +34,15 @@ Public Class OptionsTests
         Press(Dialog.btnUserGuide)
         Dialog.Close()
         Finish()
+        ' A stored file name too short to hold a number does not stop Cancel from keeping the rest.
+        SaveSetting("LVIC", "PARAS", "fileName0", "a.bmp")
         window = Start(ProbeShowing("01_clean.png"), keepSettings:=True)
         Assert.Equal(30, window.lbl_FK.Contrast.Value)
+        Dim format = GLB.formatNumber
+        Dialog.Show()
+        Press(Dialog.btnCancel)
+        Assert.Equal(format, GLB.formatNumber)
+        Assert.NotEqual(0, format)
     End Sub
 
     <Fact>
@@ -91,6 +98,16 @@ Public Class OptionsTests
         Dialog.CheckBoxWV.Checked = True
         Press(Dialog.btnOK)
         Assert.True(GLB.b200)
+        ' In wide view Digital Zoom is off, as unticking wide view turns it on; closing by the title
+        ' bar undoes the unticking.
+        Dialog.Show()
+        Dialog.Timer_Dog.Enabled = False
+        Assert.False(Dialog.btnZoom.Enabled)
+        Dialog.CheckBoxWV.Checked = False
+        Assert.True(Dialog.btnZoom.Enabled)
+        Dialog.Close()
+        Assert.True(GLB.b200)
+        Assert.False(GLB.bZoom)
         Using frame = Image.FromHbitmap(window.lbl_FK.SnapShot2HBITMAP())
             Assert.Equal(New Size(1280, 960), frame.Size)
         End Using
