@@ -57,7 +57,7 @@ Partial Public Class Main
         Dim rLineR As Integer                       '缩小的水平基线下标
         Dim rColR As Integer                        '缩小的垂直基线下标
         Dim rLine(500) As Integer                   '水平行的频率数
-        Dim rColumn(500) As Integer                 '垂直行的频率数
+        Dim rColumn(640) As Integer                 '垂直行的频率数
         Dim dHCount As Integer                      '水平光弧元素数目
         Dim dVCount As Integer                      '垂直光弧元素数目
         Dim rHColor(640) As Integer                 '水平梢彩线的能量数

@@ -19,6 +19,20 @@ Public Class LocateTests
         Press(window.btnLive)
         Assert.False(window.PictureBox1.Visible)
         Assert.Equal(Global.ZALDAVO.My.Resources.Frozen, window.btnLive.Text)
+        ' A hair across the whole frame does not hide the fibre.
+        Dim probe = NewFolder()
+        Using frame As New Bitmap(Path.Combine(SampleFrames, "01_clean.png"))
+            Using g = Graphics.FromImage(frame), hair As New Pen(Color.FromArgb(40, 40, 40), 2)
+                g.DrawLine(hair, 0, 100, 639, 100)
+            End Using
+            frame.Save(Path.Combine(probe, "hair.png"), Imaging.ImageFormat.Png)
+        End Using
+        Finish()
+        window = Start(probe)
+        Press(window.btnLive)
+        Assert.Equal(0, GLB.ErrCode)
+        Assert.InRange(window.xc, 233, 239)
+        Assert.InRange(window.yc, 319, 325)
     End Sub
 
     <Fact>
