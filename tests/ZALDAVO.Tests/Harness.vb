@@ -216,4 +216,14 @@ Public Module Frames
             frame.Save(Path.Combine(folder, "dot.png"), Imaging.ImageFormat.Png)
         End Using
     End Sub
+
+    ''' <summary>Writes the clean sample frame with a 2 px line of one grey level from (x1, y1) to (x2, y2).</summary>
+    Public Sub CleanWithLine(ByVal folder As String, ByVal grey As Integer, ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer)
+        Using frame As New Bitmap(Path.Combine(SampleFrames, "01_clean.png"))
+            Using g = Graphics.FromImage(frame), line As New Pen(Color.FromArgb(grey, grey, grey), 2)
+                g.DrawLine(line, x1, y1, x2, y2)
+            End Using
+            frame.Save(Path.Combine(folder, "line.png"), Imaging.ImageFormat.Png)
+        End Using
+    End Sub
 End Module

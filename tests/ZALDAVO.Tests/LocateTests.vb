@@ -21,12 +21,7 @@ Public Class LocateTests
         Assert.Equal(Global.ZALDAVO.My.Resources.Frozen, window.btnLive.Text)
         ' A hair across the whole frame does not hide the fibre.
         Dim probe = NewFolder()
-        Using frame As New Bitmap(Path.Combine(SampleFrames, "01_clean.png"))
-            Using g = Graphics.FromImage(frame), hair As New Pen(Color.FromArgb(40, 40, 40), 2)
-                g.DrawLine(hair, 0, 100, 639, 100)
-            End Using
-            frame.Save(Path.Combine(probe, "hair.png"), Imaging.ImageFormat.Png)
-        End Using
+        CleanWithLine(probe, 40, 0, 100, 639, 100)
         Finish()
         window = Start(probe)
         Press(window.btnLive)
