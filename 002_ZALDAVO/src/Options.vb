@@ -243,7 +243,6 @@ Public Class Options
         original_formatnumber = formatNumber
         original_formatname = formatName
         original_bzoom = bZoom
-L0:
     End Sub
 
     ''' <summary>
