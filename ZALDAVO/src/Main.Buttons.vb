@@ -45,7 +45,7 @@ Partial Public Class Main
         ' Without b200 the frame is taken straight from the video control as an HBITMAP.
         If Not GLB.b200 Then
             'save to bitmap
-            HDL = lbl_FK.SnapShot2HBITMAP()
+            HDL = AxVideoCap1.SnapShot2HBITMAP()
             ' Image.FromHbitmap makes a new bitmap on every call, so the picture box and
             ' GLB.oImage hold separate bitmaps of the same snapshot.
             PictureBox1.Image = System.Drawing.Image.FromHbitmap(HDL)
@@ -240,9 +240,9 @@ Partial Public Class Main
 #Region "Zoom Mode Function"
     Private Sub btnZoomUp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnZoomUp.Click
         ' Each one-pixel pan is copied into GLB.vLeft and GLB.vTop for the zoomed save.
-        lbl_FK.Top = lbl_FK.Top - 1
-        GLB.vLeft = lbl_FK.Left
-        GLB.vTop = lbl_FK.Top
+        AxVideoCap1.Top = AxVideoCap1.Top - 1
+        GLB.vLeft = AxVideoCap1.Left
+        GLB.vTop = AxVideoCap1.Top
     End Sub
 
     Private Sub btnZoomUp_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnZoomUp.EnabledChanged
@@ -273,9 +273,9 @@ Partial Public Class Main
     End Sub
 
     Private Sub btnZoomLeft_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnZoomLeft.Click
-        lbl_FK.Left = lbl_FK.Left - 1
-        GLB.vLeft = lbl_FK.Left
-        GLB.vTop = lbl_FK.Top
+        AxVideoCap1.Left = AxVideoCap1.Left - 1
+        GLB.vLeft = AxVideoCap1.Left
+        GLB.vTop = AxVideoCap1.Top
     End Sub
 
     Private Sub btnZoomLeft_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnZoomLeft.EnabledChanged
@@ -302,9 +302,9 @@ Partial Public Class Main
     End Sub
 
     Private Sub btnZoomRight_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnZoomRight.Click
-        lbl_FK.Left = lbl_FK.Left + 1
-        GLB.vLeft = lbl_FK.Left
-        GLB.vTop = lbl_FK.Top
+        AxVideoCap1.Left = AxVideoCap1.Left + 1
+        GLB.vLeft = AxVideoCap1.Left
+        GLB.vTop = AxVideoCap1.Top
     End Sub
 
     Private Sub btnZoomRight_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnZoomRight.EnabledChanged
@@ -331,9 +331,9 @@ Partial Public Class Main
     End Sub
 
     Private Sub btnZoomDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnZoomDown.Click
-        lbl_FK.Top = lbl_FK.Top + 1
-        GLB.vLeft = lbl_FK.Left
-        GLB.vTop = lbl_FK.Top
+        AxVideoCap1.Top = AxVideoCap1.Top + 1
+        GLB.vLeft = AxVideoCap1.Left
+        GLB.vTop = AxVideoCap1.Top
     End Sub
 
     Private Sub btnZoomDown_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnZoomDown.EnabledChanged
@@ -582,18 +582,18 @@ Partial Public Class Main
         bSaveZoom = False
         ' The control grows by ZoomFactor and its origin resets to (0, 0). Example: 640x480 at
         ' ZoomFactor 1.5 becomes 960x720.
-        lbl_FK.Width = GLB.pWidth * ZoomFactor
-        lbl_FK.Height = GLB.pHeight * ZoomFactor
+        AxVideoCap1.Width = GLB.pWidth * ZoomFactor
+        AxVideoCap1.Height = GLB.pHeight * ZoomFactor
         ' viWidth and viHeight keep the zoomed size for the crop in btnSaveZoom_Click.
         viWidth = CInt(GLB.pWidth * ZoomFactor)
         viHeight = CInt(GLB.pHeight * ZoomFactor)
-        lbl_FK.Left = 0
-        lbl_FK.Top = 0
-        lbl_FK.ResizeControl(viWidth, viHeight)
+        AxVideoCap1.Left = 0
+        AxVideoCap1.Top = 0
+        AxVideoCap1.ResizeControl(viWidth, viHeight)
         ' btnSaveZoom_Click reads GLB.vLeft and GLB.vTop to place its crop, so every move of
-        ' lbl_FK updates them.
-        GLB.vLeft = lbl_FK.Left
-        GLB.vTop = lbl_FK.Top
+        ' AxVideoCap1 updates them.
+        GLB.vLeft = AxVideoCap1.Left
+        GLB.vTop = AxVideoCap1.Top
 
 
     End Sub
@@ -602,10 +602,10 @@ Partial Public Class Main
         If ZoomFactor > 1 Then
             ' The enlarged control is centred over the unzoomed position (3, 27). Example:
             ' pWidth=640, pHeight=480 and ZoomFactor=2 give Left=-317 and Top=-213.
-            lbl_FK.Left = 3 - ((GLB.pWidth * ZoomFactor - GLB.pWidth) / 2)
-            lbl_FK.Top = 27 - ((GLB.pHeight * ZoomFactor - GLB.pHeight) / 2)
-            GLB.vLeft = lbl_FK.Left
-            GLB.vTop = lbl_FK.Top
+            AxVideoCap1.Left = 3 - ((GLB.pWidth * ZoomFactor - GLB.pWidth) / 2)
+            AxVideoCap1.Top = 27 - ((GLB.pHeight * ZoomFactor - GLB.pHeight) / 2)
+            GLB.vLeft = AxVideoCap1.Left
+            GLB.vTop = AxVideoCap1.Top
         End If
     End Sub
 
@@ -614,7 +614,7 @@ Partial Public Class Main
         ' bSaveZoom guards the zoomed save in the same way.
         If Not bSaveZoom Then
 
-            HDL = lbl_FK.SnapShot2HBITMAP()
+            HDL = AxVideoCap1.SnapShot2HBITMAP()
             ZoomImage = System.Drawing.Image.FromHbitmap(HDL)
             If ZoomFactor > 1 Then
                 ' The snapshot is first scaled to 640x480.

@@ -15,7 +15,7 @@ Partial Class Main
     Friend WithEvents Timer_mouse As Timer
 
     Friend WithEvents AxU As AxUMHCONTROLLib.AxUMHControl
-    Friend WithEvents lbl_FK As AxVIDEOCAPLib.AxVideoCap
+    Friend WithEvents AxVideoCap1 As AxVIDEOCAPLib.AxVideoCap
     Friend WithEvents GroupBox_Main As System.Windows.Forms.GroupBox
     Friend WithEvents PBar1 As System.Windows.Forms.ProgressBar
     Friend WithEvents CheckBoxCap As System.Windows.Forms.CheckBox
@@ -90,7 +90,7 @@ Partial Class Main
         Me.PictureBox3 = New System.Windows.Forms.PictureBox()
         Me.Timer_mouse = New System.Windows.Forms.Timer(Me.components)
         Me.AxU = New AxUMHCONTROLLib.AxUMHControl()
-        Me.lbl_FK = New AxVIDEOCAPLib.AxVideoCap()
+        Me.AxVideoCap1 = New AxVIDEOCAPLib.AxVideoCap()
         Me.GroupBox_Main = New System.Windows.Forms.GroupBox()
         Me.PBar1 = New System.Windows.Forms.ProgressBar()
         Me.CheckBoxCap = New System.Windows.Forms.CheckBox()
@@ -146,7 +146,7 @@ Partial Class Main
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PictureBox3, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.AxU, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.lbl_FK, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.AxVideoCap1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GroupBox_Main.SuspendLayout()
         Me.Panel3.SuspendLayout()
         Me.Panel2.SuspendLayout()
@@ -208,11 +208,11 @@ Partial Class Main
         Me.AxU.Name = "AxU"
         Me.AxU.OcxState = CType(resources.GetObject("AxU.OcxState"), System.Windows.Forms.AxHost.State)
         '
-        'lbl_FK
+        'AxVideoCap1
         '
-        resources.ApplyResources(Me.lbl_FK, "lbl_FK")
-        Me.lbl_FK.Name = "lbl_FK"
-        Me.lbl_FK.OcxState = CType(resources.GetObject("lbl_FK.OcxState"), System.Windows.Forms.AxHost.State)
+        resources.ApplyResources(Me.AxVideoCap1, "AxVideoCap1")
+        Me.AxVideoCap1.Name = "AxVideoCap1"
+        Me.AxVideoCap1.OcxState = CType(resources.GetObject("AxVideoCap1.OcxState"), System.Windows.Forms.AxHost.State)
         '
         'GroupBox_Main
         '
@@ -810,7 +810,7 @@ Partial Class Main
         Me.Controls.Add(Me.AxU)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.PictureBox1)
-        Me.Controls.Add(Me.lbl_FK)
+        Me.Controls.Add(Me.AxVideoCap1)
         Me.KeyPreview = True
         Me.Name = "Main"
         Me.StatusStrip1.ResumeLayout(False)
@@ -818,7 +818,7 @@ Partial Class Main
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.PictureBox3, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.AxU, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.lbl_FK, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.AxVideoCap1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox_Main.ResumeLayout(False)
         Me.GroupBox_Main.PerformLayout()
         Me.Panel3.ResumeLayout(False)

@@ -20,7 +20,7 @@ Partial Public Class Main
         Options.lbVideoDevice.Text = ""
 
         NoProbe = True
-        oDevices = lbl_FK.Devices
+        oDevices = AxVideoCap1.Devices
         Dim n1 As Device
         ' The loop does not stop at a match, so with several probes attached the last one listed
         ' is used. i counts every device, so deviceNumber is the probe's position in the list.
@@ -41,9 +41,9 @@ Partial Public Class Main
             Exit Sub
         End If
 
-        lbl_FK.Device = deviceNumber
-        lbl_FK.LicenseKey = "YOUR_VIDEOCAP_LICENSE_KEY"
-        lbl_FK.ShowDateTime = False ' Timestamp
+        AxVideoCap1.Device = deviceNumber
+        AxVideoCap1.LicenseKey = "YOUR_VIDEOCAP_LICENSE_KEY"
+        AxVideoCap1.ShowDateTime = False ' Timestamp
         Bitw = 640
         Bith = 480
         ' These are the last valid pixel indexes: 640 gives 639, and 480 gives 479.
@@ -72,9 +72,9 @@ Partial Public Class Main
                 formatNumber = 4  '1.3M YUY2 (640x480)
             End If
             ' The format is set before Start, so capture begins in the chosen YUY2 640x480 mode.
-            lbl_FK.VideoFormat = formatNumber
+            AxVideoCap1.VideoFormat = formatNumber
             formatName = "YUY2 (640x480)"
-            lbl_FK.Start()
+            AxVideoCap1.Start()
         End If
         Exit Sub
 errhandle:

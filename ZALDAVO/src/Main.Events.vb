@@ -5,7 +5,7 @@ Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' True until the first DeviceChange event. See lbl_FK_DeviceChange.
+    ''' True until the first DeviceChange event. See AxVideoCap1_DeviceChange.
     ''' </summary>
     Private NoProbe As Boolean = True
     Private myProcess As New Process
@@ -110,22 +110,22 @@ Partial Public Class Main
     Public Sub Z10C()
         ' The control is stopped while it is moved and resized. It is started again before
         ' ResizeControl is called. PictureBox1 is hidden so that the live video shows.
-        Me.lbl_FK.Stop()
+        Me.AxVideoCap1.Stop()
         Me.PictureBox1.Visible = False
-        Me.lbl_FK.Width = pWidth
-        Me.lbl_FK.Height = pHeight
-        Me.lbl_FK.Left = 0
-        Me.lbl_FK.Top = 0
+        Me.AxVideoCap1.Width = pWidth
+        Me.AxVideoCap1.Height = pHeight
+        Me.AxVideoCap1.Left = 0
+        Me.AxVideoCap1.Top = 0
         Me.PictureBox1.Width = pWidth
         Me.PictureBox1.Height = pHeight
         Me.PictureBox1.Left = 0
         Me.PictureBox1.Top = 0
         viWidth = pWidth
         viHeight = pHeight
-        vLeft = Me.lbl_FK.Left
-        vTop = Me.lbl_FK.Top
-        Me.lbl_FK.Start()
-        Me.lbl_FK.ResizeControl(viWidth, viHeight)
+        vLeft = Me.AxVideoCap1.Left
+        vTop = Me.AxVideoCap1.Top
+        Me.AxVideoCap1.Start()
+        Me.AxVideoCap1.ResizeControl(viWidth, viHeight)
         bZ10 = True
     End Sub
     Private Sub loadDefault()
@@ -162,51 +162,51 @@ Partial Public Class Main
         iCriteria(58) = "0"
     End Sub
     Public Sub WideViewVF()
-        Me.lbl_FK.Stop()
-        Me.lbl_FK.Width = pWidth
-        Me.lbl_FK.Height = pHeight
-        Me.lbl_FK.Left = 0
-        Me.lbl_FK.Top = 0
+        Me.AxVideoCap1.Stop()
+        Me.AxVideoCap1.Width = pWidth
+        Me.AxVideoCap1.Height = pHeight
+        Me.AxVideoCap1.Left = 0
+        Me.AxVideoCap1.Top = 0
         Me.PictureBox1.Width = pWidth
         Me.PictureBox1.Height = pHeight
         Me.PictureBox1.Left = 0
         Me.PictureBox1.Top = 0
         viWidth = pWidth
         viHeight = pHeight
-        vLeft = Me.lbl_FK.Left
-        vTop = Me.lbl_FK.Top
+        vLeft = Me.AxVideoCap1.Left
+        vTop = Me.AxVideoCap1.Top
         deviceName = "Vimicro UVC"
         ' formatNumber and formatName are set as a pair and must be changed together. VideoFormat
         ' is applied only while capture is stopped.
         formatNumber = 19
         formatName = "YUY2 (1280x960)"
-        Me.lbl_FK.VideoFormat = formatNumber
-        Me.lbl_FK.Start()
+        Me.AxVideoCap1.VideoFormat = formatNumber
+        Me.AxVideoCap1.Start()
         bZoom = False
     End Sub
     Public Sub NormalViewVF()
         bZoom = False
-        Me.lbl_FK.Stop()
-        Me.lbl_FK.Width = pWidth
-        Me.lbl_FK.Height = pHeight
-        Me.lbl_FK.Left = 0
-        Me.lbl_FK.Top = 0
+        Me.AxVideoCap1.Stop()
+        Me.AxVideoCap1.Width = pWidth
+        Me.AxVideoCap1.Height = pHeight
+        Me.AxVideoCap1.Left = 0
+        Me.AxVideoCap1.Top = 0
         Me.PictureBox1.Width = pWidth
         Me.PictureBox1.Height = pHeight
         Me.PictureBox1.Left = 0
         Me.PictureBox1.Top = 0
         viWidth = pWidth
         viHeight = pHeight
-        vLeft = Me.lbl_FK.Left
-        vTop = Me.lbl_FK.Top
+        vLeft = Me.AxVideoCap1.Left
+        vTop = Me.AxVideoCap1.Top
         deviceName = "Vimicro UVC"
         formatNumber = 12
         formatName = "YUY2 (640x480)"
-        Me.lbl_FK.VideoFormat = formatNumber
-        Me.lbl_FK.Start()
+        Me.AxVideoCap1.VideoFormat = formatNumber
+        Me.AxVideoCap1.Start()
 
     End Sub
-    Private Sub lbl_FK_ClickEvent(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl_FK.ClickEvent
+    Private Sub AxVideoCap1_ClickEvent(ByVal sender As Object, ByVal e As System.EventArgs) Handles AxVideoCap1.ClickEvent
         ' A click on the video runs F12 with whatever AnalyzeOnFrozen already holds.
         F12()
     End Sub
@@ -216,7 +216,7 @@ Partial Public Class Main
     ''' or left. NoProbe starts True, so the first event counts as a probe arriving. Two events of
     ''' the same kind in a row leave the state inverted.
     ''' </summary>
-    Private Sub lbl_FK_DeviceChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl_FK.DeviceChange
+    Private Sub AxVideoCap1_DeviceChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles AxVideoCap1.DeviceChange
 
         If NoProbe = False Then
             ShowNoProbe()
@@ -225,7 +225,7 @@ Partial Public Class Main
             NoProbe = False
             b200 = False
             ShowProbe()
-            Me.lbl_FK.RefreshVideoDevice(deviceNumber)
+            Me.AxVideoCap1.RefreshVideoDevice(deviceNumber)
             InitOption1()
             InitOption2()
             ' The Snap setting is reset to "0" and any running snap process is ended before
@@ -246,7 +246,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub lbl_FK_MouseMoveEvent(ByVal sender As Object, ByVal e As AxVIDEOCAPLib._DVideoCapEvents_MouseMoveEvent) Handles lbl_FK.MouseMoveEvent
+    Private Sub AxVideoCap1_MouseMoveEvent(ByVal sender As Object, ByVal e As AxVIDEOCAPLib._DVideoCapEvents_MouseMoveEvent) Handles AxVideoCap1.MouseMoveEvent
         ' This maps control coordinates to image indices. lx is the row (from e.y) and ly is the
         ' column (from e.x), to match the (row, column) layout of the 480x640 arrays. Example: e.x
         ' = 300 gives 300 * 640 / 599 = 320.5, which rounds to 321.
@@ -326,21 +326,21 @@ Partial Public Class Main
             ' vLeft and vTop must follow every move of the video control, because the resize
             ' routines and other code read them as its position.
             Case 7
-                lbl_FK.Top = lbl_FK.Top + 2
-                vLeft = lbl_FK.Left
-                vTop = lbl_FK.Top
+                AxVideoCap1.Top = AxVideoCap1.Top + 2
+                vLeft = AxVideoCap1.Left
+                vTop = AxVideoCap1.Top
             Case 8
-                lbl_FK.Left = lbl_FK.Left + 2
-                vLeft = lbl_FK.Left
-                vTop = lbl_FK.Top
+                AxVideoCap1.Left = AxVideoCap1.Left + 2
+                vLeft = AxVideoCap1.Left
+                vTop = AxVideoCap1.Top
             Case 9
-                lbl_FK.Left = lbl_FK.Left - 2
-                vLeft = lbl_FK.Left
-                vTop = lbl_FK.Top
+                AxVideoCap1.Left = AxVideoCap1.Left - 2
+                vLeft = AxVideoCap1.Left
+                vTop = AxVideoCap1.Top
             Case 10
-                lbl_FK.Top = lbl_FK.Top - 2
-                vLeft = lbl_FK.Left
-                vTop = lbl_FK.Top
+                AxVideoCap1.Top = AxVideoCap1.Top - 2
+                vLeft = AxVideoCap1.Left
+                vTop = AxVideoCap1.Top
             Case Else
         End Select
     End Sub
@@ -628,7 +628,7 @@ Partial Public Class Main
             ' FromHbitmap copies the pixels, so the handle must stay valid until both copies below
             ' are made, and DeleteObject must come after them. Without DeleteObject, each freeze
             ' leaks one GDI handle.
-            HDL = Me.lbl_FK.SnapShot2HBITMAP
+            HDL = Me.AxVideoCap1.SnapShot2HBITMAP
             PictureBox1.Image = Bitmap.FromHbitmap(HDL)
             btnCap.Enabled = True
             btnLive.Text = My.Resources.Liv

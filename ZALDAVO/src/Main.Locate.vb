@@ -531,7 +531,7 @@ Lab312:
     End Sub
 
     Private Sub Cali()
-        HDL = lbl_FK.SnapShot2HBITMAP
+        HDL = AxVideoCap1.SnapShot2HBITMAP
         PictureBox1.Image = Image.FromHbitmap(HDL)
         PictureBox1.Visible = True
         ToolStripStatusLabel0.Text = ""
@@ -649,7 +649,7 @@ Lab312:
 
     Private Sub FreezeIt()
         If GLB.b200 = True Then Exit Sub
-        HDL = lbl_FK.SnapShot2HBITMAP
+        HDL = AxVideoCap1.SnapShot2HBITMAP
         ' Two FromHbitmap calls give PictureBox1 and GLB.oImage separate bitmaps before the handle
         ' is freed.
         PictureBox1.Image = Image.FromHbitmap(HDL)

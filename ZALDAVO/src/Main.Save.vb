@@ -28,7 +28,7 @@ Partial Public Class Main
         ElseIf PictureBox1.Visible Then
             SaveNextImage(PictureBox1.Image)
         Else
-            HDL = lbl_FK.SnapShot2HBITMAP
+            HDL = AxVideoCap1.SnapShot2HBITMAP
             Using frame As Image = Image.FromHbitmap(HDL)
                 SaveNextImage(frame)
             End Using

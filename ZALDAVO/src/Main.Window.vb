@@ -63,8 +63,8 @@ Partial Public Class Main
             BValue = CInt(GetSetting("LVIC", "PARAS", "USB28Brightness", CStr(USB28Brightness)))
             CValue = CInt(GetSetting("LVIC", "PARAS", "USB28Contrast", CStr(USB28Contrast)))
         End If
-        lbl_FK.Brightness.Value = BValue
-        lbl_FK.Contrast.Value = CValue
+        AxVideoCap1.Brightness.Value = BValue
+        AxVideoCap1.Contrast.Value = CValue
     End Sub
 
     ''' <summary>
@@ -125,7 +125,7 @@ Partial Public Class Main
         SaveSetting("LVIC", "PARAS", "ReportBase", ReportBase)
         SaveSetting("LVIC", "PARAS", "sumFile", sumFile)
         SaveSetting("LVIC", "PARAS", "sFileLine", CStr(sFileLine))
-        lbl_FK.Stop()
+        AxVideoCap1.Stop()
     End Sub
 
     ''' <summary>
@@ -138,7 +138,7 @@ Partial Public Class Main
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         If Not bBar Or NoProbe Then Exit Sub
         Dim sharp As Single = 0
-        HDL = lbl_FK.SnapShot2HBITMAP
+        HDL = AxVideoCap1.SnapShot2HBITMAP
         Using frame As Bitmap = Image.FromHbitmap(HDL)
             Dim data As BitmapData = frame.LockBits(New Rectangle(0, 0, frame.Width, frame.Height), ImageLockMode.ReadOnly, PixelFormat.Format24bppRgb)
             Dim bytes(data.Stride * data.Height - 1) As Byte

@@ -57,10 +57,10 @@ Public Class Options
         ' the sliders were left elsewhere. After Apply, BValue and CValue equal the sliders, so
         ' nothing changes.
         If BValue <> GTrackBar_Brightness.Value Then
-            Main.lbl_FK.Brightness.Value = BValue
+            Main.AxVideoCap1.Brightness.Value = BValue
         End If
         If CValue <> GTrackBar_Contrast.Value Then
-            Main.lbl_FK.Contrast.Value = CValue
+            Main.AxVideoCap1.Contrast.Value = CValue
         End If
         ' Pairs with Options_Load, which stops Main.Timer1 and starts the key check.
         Timer_Dog.Enabled = False
@@ -171,11 +171,11 @@ Public Class Options
 
         ' Min and Max are set before Value so the value is placed within the camera's range.
         ' Setting Value raises ValueChanged and writes the same value back to the camera.
-        GTrackBar_Brightness.MinValue = Main.lbl_FK.Brightness.Min
-        GTrackBar_Brightness.MaxValue = Main.lbl_FK.Brightness.Max
+        GTrackBar_Brightness.MinValue = Main.AxVideoCap1.Brightness.Min
+        GTrackBar_Brightness.MaxValue = Main.AxVideoCap1.Brightness.Max
         GTrackBar_Brightness.Value = BValue
-        GTrackBar_Contrast.MinValue = Main.lbl_FK.Contrast.Min
-        GTrackBar_Contrast.MaxValue = Main.lbl_FK.Contrast.Max
+        GTrackBar_Contrast.MinValue = Main.AxVideoCap1.Contrast.Min
+        GTrackBar_Contrast.MaxValue = Main.AxVideoCap1.Contrast.Max
         GTrackBar_Contrast.Value = CValue
 
         nFormat = fileType
@@ -347,7 +347,7 @@ Public Class Options
             End If
 
             If b640 Or b200 Then
-                Main.lbl_FK.FrameRate = 30
+                Main.AxVideoCap1.FrameRate = 30
                 Main.RB_Live.Enabled = True
                 Main.RB_Frozen.Enabled = True
             Else
@@ -448,8 +448,8 @@ Public Class Options
         ' Without zoom, the video frame returns to pWidth by pHeight and the digital zoom group is
         ' swapped back for the main group.
         If bZoom = False Then
-            Main.lbl_FK.Width = pWidth
-            Main.lbl_FK.Height = pHeight
+            Main.AxVideoCap1.Width = pWidth
+            Main.AxVideoCap1.Height = pHeight
             Main.viWidth = pWidth : Main.viHeight = pHeight
             If Main.GroupBox_DZ.Visible Then
                 Main.Z10C()
@@ -461,7 +461,7 @@ Public Class Options
 
             ' Zoom restarts at 10 before Z10C applies the new format.
             Main.GTrackBar_Zoom.Value = 10
-            Main.lbl_FK.VideoFormat = formatNumber
+            Main.AxVideoCap1.VideoFormat = formatNumber
             Main.Z10C()
             Main.GroupBox_DZ.Visible = True
         End If
@@ -549,11 +549,11 @@ Public Class Options
     ''' Brightness reaches the camera as the slider moves, before Apply.
     ''' </summary>
     Private Sub GTrackBar_Brightness_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GTrackBar_Brightness.ValueChanged
-        Main.lbl_FK.Brightness.Value = GTrackBar_Brightness.Value
+        Main.AxVideoCap1.Brightness.Value = GTrackBar_Brightness.Value
     End Sub
 
     Private Sub GTrackBar_Contrast_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GTrackBar_Contrast.ValueChanged
-        Main.lbl_FK.Contrast.Value = GTrackBar_Contrast.Value
+        Main.AxVideoCap1.Contrast.Value = GTrackBar_Contrast.Value
 
     End Sub
 
@@ -692,7 +692,7 @@ Public Class Options
     Private Sub btnZoom_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnZoom.Click
         bSaveChanges = True
         bZoom = True
-        Main.lbl_FK.VideoFormat = formatNumber
+        Main.AxVideoCap1.VideoFormat = formatNumber
         Main.Z10C()
         Main.GTrackBar_Zoom.Value = 10
         Main.GroupBox_DZ.Visible = True
@@ -878,7 +878,7 @@ Public Class Options
         If formatNumber = 19 Then
             If CheckBoxWV.Checked Then
                 CheckBoxFB.Enabled = True
-                Main.lbl_FK.FrameRate = 30
+                Main.AxVideoCap1.FrameRate = 30
                 Main.RB_Live.Enabled = True
                 Main.RB_Frozen.Enabled = True
                 CheckBoxDis.Enabled = True

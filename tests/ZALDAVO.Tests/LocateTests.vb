@@ -49,7 +49,7 @@ Public Class LocateTests
             Next
             frame.Save(Path.Combine(probe, "plain.png"), Imaging.ImageFormat.Png)
         End Using
-        window.lbl_FK.Start()
+        window.AxVideoCap1.Start()
         Press(window.btnLive)
         Press(window.btnLive)
         Assert.Equal(32, GLB.ErrCode)
@@ -57,7 +57,7 @@ Public Class LocateTests
         Press(window.btnLive)
         File.Delete(Path.Combine(probe, "plain.png"))
         File.Copy(Path.Combine(SampleFrames, "01_clean.png"), Path.Combine(probe, "clean.png"))
-        window.lbl_FK.Start()
+        window.AxVideoCap1.Start()
         Press(window.btnLive)
         Assert.Equal(0, GLB.ErrCode)
     End Sub

@@ -16,18 +16,18 @@ Public Class OptionsTests
         Assert.Equal("YUY2 (640x480)", Dialog.cbVideoFormat.Text)
         Assert.Equal(GLB.USB28Brightness, Dialog.GTrackBar_Brightness.Value)
         Dialog.GTrackBar_Brightness.Value = 100
-        Assert.Equal(100, window.lbl_FK.Brightness.Value)
+        Assert.Equal(100, window.AxVideoCap1.Brightness.Value)
         Press(Dialog.btnCancel)
-        Assert.Equal(GLB.USB28Brightness, window.lbl_FK.Brightness.Value)
+        Assert.Equal(GLB.USB28Brightness, window.AxVideoCap1.Brightness.Value)
         Dialog.Show()
         Dialog.GTrackBar_Contrast.Value = 30
         Press(Dialog.btnOK)
         Assert.Equal("30", GetSetting("LVIC", "PARAS", "USB28Contrast"))
         Dialog.Show()
         Press(Dialog.lblContrast)
-        Assert.Equal(GLB.USB28Contrast, window.lbl_FK.Contrast.Value)
+        Assert.Equal(GLB.USB28Contrast, window.AxVideoCap1.Contrast.Value)
         Dialog.Close()
-        Assert.Equal(30, window.lbl_FK.Contrast.Value)
+        Assert.Equal(30, window.AxVideoCap1.Contrast.Value)
         ' The user guide that ships beside the program goes to the desktop's viewer.
         Assert.True(File.Exists(Path.Combine(GLB.AppPath, "ConnectorViewPlusRevD.pdf")))
         Dialog.Show()
@@ -37,7 +37,7 @@ Public Class OptionsTests
         ' A stored file name too short to hold a number does not stop Cancel from keeping the rest.
         SaveSetting("LVIC", "PARAS", "fileName0", "a.bmp")
         window = Start(ProbeShowing("01_clean.png"), keepSettings:=True)
-        Assert.Equal(30, window.lbl_FK.Contrast.Value)
+        Assert.Equal(30, window.AxVideoCap1.Contrast.Value)
         Dim format = GLB.formatNumber
         Dialog.Show()
         Press(Dialog.btnCancel)
@@ -90,7 +90,7 @@ Public Class OptionsTests
         Assert.Equal(4, Dialog.cbVideoFormat.Items.Count)
         Dialog.cbVideoFormat.SelectedIndex = 1
         Press(Dialog.btnOK)
-        Assert.Equal(17, window.lbl_FK.VideoFormat)
+        Assert.Equal(17, window.AxVideoCap1.VideoFormat)
         Assert.True(window.GroupBox_DZ.Visible)
         Dialog.Show()
         Dialog.Timer_Dog.Enabled = False
@@ -108,7 +108,7 @@ Public Class OptionsTests
         Dialog.Close()
         Assert.True(GLB.b200)
         Assert.False(GLB.bZoom)
-        Using frame = Image.FromHbitmap(window.lbl_FK.SnapShot2HBITMAP())
+        Using frame = Image.FromHbitmap(window.AxVideoCap1.SnapShot2HBITMAP())
             Assert.Equal(New Size(1280, 960), frame.Size)
         End Using
         Key(window, Keys.F11)
@@ -167,14 +167,14 @@ Public Class OptionsTests
         Dim window = Start(ProbeShowing("01_clean.png"))
         window.GroupBox_DZ.Visible = True
         window.GTrackBar_Zoom.Value = 20
-        Assert.Equal(1280, window.lbl_FK.Width)
+        Assert.Equal(1280, window.AxVideoCap1.Width)
         Assert.True(window.btnZoomLeft.Enabled)
         Press(window.btnZoomRight)
-        Assert.Equal(1, window.lbl_FK.Left)
+        Assert.Equal(1, window.AxVideoCap1.Left)
         Hold(window.btnZoomDown, 700)
-        Assert.True(window.lbl_FK.Top >= 4)
+        Assert.True(window.AxVideoCap1.Top >= 4)
         Press(window.btnCenter)
-        Assert.Equal(New Point(-317, -213), window.lbl_FK.Location)
+        Assert.Equal(New Point(-317, -213), window.AxVideoCap1.Location)
     End Sub
 
     <Fact>

@@ -13,10 +13,10 @@ Public Class StartTests
         Assert.False(window.btnNotes.Enabled)
         Assert.Equal("USB 2861 Device", GLB.deviceName)
         Assert.False(window.PictureBox3.Visible)
-        Assert.Equal(GLB.USB28Brightness, window.lbl_FK.Brightness.Value)
+        Assert.Equal(GLB.USB28Brightness, window.AxVideoCap1.Brightness.Value)
         Assert.Equal("0", GLB.iCriteria(12))
         Assert.Equal(R.NoLimit, GLB.iCriteria(14))
-        Using frame = Image.FromHbitmap(window.lbl_FK.SnapShot2HBITMAP())
+        Using frame = Image.FromHbitmap(window.AxVideoCap1.SnapShot2HBITMAP())
             Assert.Equal(New Size(640, 480), frame.Size)
         End Using
     End Sub
