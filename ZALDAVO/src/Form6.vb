@@ -9,7 +9,7 @@ Public Class Form6
     ''' iCriteria slots that DrawCirs1's limit test reads. Zone D defects under 10µm have none.
     ''' </summary>
     Public Sub SetInfos(ByVal MMode As Integer)
-        Dim mm As Boolean = (MMode = 1)
+        Dim mm As Boolean = (MMode = MeasMode.MM)
         CAS1.Text = iCriteria(If(mm, 34, 12))
         CAS2.Text = iCriteria(If(mm, 36, 12))
         CAD1.Text = iCriteria(If(mm, 46, 22))

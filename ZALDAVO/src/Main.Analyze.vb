@@ -36,7 +36,7 @@ Partial Public Class Main
         Dim g As Graphics = Graphics.FromImage(MyTempBmp)
         Dim rings As New List(Of KeyValuePair(Of Integer, Color))
         Dim inner As Color = If(bMPO, Color.OrangeRed, Color.Yellow)
-        If MMode = 1 Then
+        If MMode = MeasMode.MM Then
             rings.Add(New KeyValuePair(Of Integer, Color)(Int(r * 65 / 125), inner))
         Else
             rings.Add(New KeyValuePair(Of Integer, Color)(Int(r * 9 / 125), inner))

@@ -98,7 +98,7 @@ Partial Public Class Main
             iMPO = 0
             bMPO = False
             RB_MPO.Checked = False
-            If GLB.MMode = 1 Then RB_MM.Checked = True Else RB_SM.Checked = True
+            If GLB.MMode = MeasMode.MM Then RB_MM.Checked = True Else RB_SM.Checked = True
         End If
         GroupBox_MZA.Visible = False
     End Sub
@@ -395,7 +395,7 @@ Partial Public Class Main
     Private Sub RB_MM_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_MM.CheckedChanged
         ' RB_MM sets MMode 1 and RB_SM sets 0. btnExit2Live_Click uses MMode to pick which one to
         ' recheck.
-        If RB_MM.Checked Then GLB.MMode = 1 : bMPO = False : iMPO = 0
+        If RB_MM.Checked Then GLB.MMode = MeasMode.MM : bMPO = False : iMPO = 0
     End Sub
 
     Private Sub RB_MPO_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_MPO.CheckedChanged
@@ -413,7 +413,7 @@ Partial Public Class Main
 
 
     Private Sub RB_SM_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_SM.CheckedChanged
-        If RB_SM.Checked Then GLB.MMode = 0 : bMPO = False : iMPO = 0
+        If RB_SM.Checked Then GLB.MMode = MeasMode.SM : bMPO = False : iMPO = 0
     End Sub
 
     Private Sub CheckBoxCap_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxCap.CheckedChanged

@@ -42,7 +42,7 @@ Partial Public Class Main
 
             TmpA = (x - xc) ^ 2 + (y - yc) ^ 2
 
-            If GLB.MMode = 1 Then
+            If GLB.MMode = MeasMode.MM Then
                 R1 = Int(rc * 65 / 125)
                 r1_2 = R1 * R1
             End If

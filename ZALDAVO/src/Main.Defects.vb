@@ -82,18 +82,18 @@ Partial Public Class Main
                 ' cv is the first (row) index and is paired with xc; ct is the second index and is
                 ' paired with yc.
                 r3 = (cv - xc) * (cv - xc) + (ct - yc) * (ct - yc)
-                If GLB.MMode = 1 Then
+                If GLB.MMode = MeasMode.MM Then
                     If r3 < R3b2 Then  'big circle
                         DOGMean = DOGMean + MyLockBitmapArray.MyBmpArray(cv, ct) : DMCount = DMCount + 1
-                        ' cTotal counts bright centre-disk pixels, here above 160. The other mode
-                        ' uses 240 and a smaller disk.
-                        If MyLockBitmapArray.MyBmpArray(cv, ct) > 160 Then cTotal = cTotal + 1
+                        ' cTotal counts bright centre-disk pixels, here above MMWhiteSpot. The other
+                        ' mode uses SMWhiteSpot and a smaller disk.
+                        If MyLockBitmapArray.MyBmpArray(cv, ct) > MMWhiteSpot Then cTotal = cTotal + 1
                     End If
                     If r3 < R4b2 And r3 > R3b2 Then SDMean = SDMean + MyLockBitmapArray.MyBmpArray(cv, ct) : SuDelta = SuDelta + 1
                 Else
                     If r3 < R2b2 Then  'big circle
                         DOGMean = DOGMean + MyLockBitmapArray.MyBmpArray(cv, ct) : DMCount = DMCount + 1
-                        If MyLockBitmapArray.MyBmpArray(cv, ct) > 240 Then cTotal = cTotal + 1
+                        If MyLockBitmapArray.MyBmpArray(cv, ct) > SMWhiteSpot Then cTotal = cTotal + 1
                     End If
                     If r3 < R4b2 And r3 > R2b2 Then SDMean = SDMean + MyLockBitmapArray.MyBmpArray(cv, ct) : SuDelta = SuDelta + 1
                 End If
@@ -283,7 +283,7 @@ Partial Public Class Main
         For cv = 1 To 479
             For ct = 1 To 638
                 r3 = (cv - xc) * (cv - xc) + (ct - yc) * (ct - yc)
-                If GLB.MMode = 1 Then
+                If GLB.MMode = MeasMode.MM Then
                     DeltaR = MyLockBitmapArray.MyBmpArray(cv, ct) - SDMean
                     If r3 < R4b2 And r3 > R3b2 Then   'Delta R as the rest region Big Circel -Middle circle
                         RDeltaR = RDeltaR + Math.Abs(DeltaR)
@@ -387,7 +387,7 @@ Partial Public Class Main
                 ' Once bMPO is seen, cNbr keeps this value for the rest of the call.
                 If bMPO Then cNbr = Val(GLB.iCriteria(10)) * 0.4
                 If bMPO Then OD = R6b2 Else OD = R4b2
-                If GLB.MMode = 1 Then
+                If GLB.MMode = MeasMode.MM Then
                     ' More than 20 bright centre-disk pixels raise the centre threshold by 0.15.
                     If cTotal > 20 Then
                         cMMeanPO = cMean + 0.15
@@ -457,7 +457,7 @@ Partial Public Class Main
                         End If
                     End If
                 End If
-                If GLB.MMode = 1 Then DO2 = R3b2 Else DO2 = r2
+                If GLB.MMode = MeasMode.MM Then DO2 = R3b2 Else DO2 = r2
                 ' Only pixels between DO2 and the R5c circle can vote, and none while bMPO is set.
                 If r3 < R5c2 And r3 > DO2 And Not bMPO Then
                     ' The threshold is the larger of the sector's mean excess and the annulus mean

@@ -36,7 +36,7 @@ N:          rc = Zsize / 2 '資料繪圖面有可能異動
             ' rc = 100 gives r3 = 52 px.
             R1 = Int(rc * 9 / 125) : r2 = Int(rc * 25 / 125) : r3 = Int(rc * 65 / 125) : r4 = Int(rc * 120 / 125) : r5 = Int(rc * 130 / 125) : r6 = 2 * rc
             If bMPO = True Then gPen.Color = Color.OrangeRed Else gPen.Color = Color.Yellow
-            If MMode = 1 Then
+            If MMode = MeasMode.MM Then
                 ' xc is the row and yc the column, so yc goes in the x argument, matching
                 ' SetPixel(i, J) below.
                 pGraph.DrawEllipse(gPen, yc - r3, xc - r3, 2 * r3, 2 * r3)
@@ -176,13 +176,13 @@ N:          rc = Zsize / 2 '資料繪圖面有可能異動
             ' swaps with MMode.
             For L = 1 To Scount
                 If Scra(L, 3) = 1 Then '管壁
-                    If MMode = 0 Then
+                    If MMode = MeasMode.SM Then
                         If Scra(L, 2) <= 5 Then ASD(1) = ASD(1) + 1 Else ASD(0) = ASD(0) + 1
                     Else
                         If Scra(L, 2) <= 3 Then ASD(1) = ASD(1) + 1 Else ASD(0) = ASD(0) + 1
                     End If
                 Else
-                    If MMode = 0 Then
+                    If MMode = MeasMode.SM Then
                         If Scra(L, 2) <= 3 Then BSD(1) = BSD(1) + 1 Else BSD(4) = BSD(4) + 1
                     Else
                         If Scra(L, 2) <= 5 Then BSD(1) = BSD(1) + 1 Else BSD(4) = BSD(4) + 1
@@ -204,7 +204,7 @@ N:          rc = Zsize / 2 '資料繪圖面有可能異動
                 If iCriteria(2 * J) = My.Resources.NoLimit Then bgLimit(2 * J) = 1000 Else bgLimit(2 * J) = Val(iCriteria(2 * J))
             Next
             ' MMode 1 reads its limits from index 34 up; other modes use 12 to 32.
-            If MMode = 1 Then
+            If MMode = MeasMode.MM Then
                 If (ASD(0) > bgLimit(36)) Or (ASD(1) > bgLimit(34)) _
                    Or (ASD(2) > bgLimit(46)) Or (ASD(3) > bgLimit(48)) Or (BSD(0) > bgLimit(50)) _
                    Or (BSD(1) > bgLimit(38)) Or (BSD(2) > bgLimit(52)) Or (BSD(3) > bgLimit(54)) Or (BSD(4) > bgLimit(40)) _

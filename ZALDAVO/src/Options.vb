@@ -927,9 +927,9 @@ Public Class Options
     ''' </summary>
     Private Sub lblBrightness_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblBrightness.Click
         If bCMOS Then
-            GTrackBar_Brightness.Value = 10
+            GTrackBar_Brightness.Value = VimBrightness
         Else
-            GTrackBar_Brightness.Value = 147
+            GTrackBar_Brightness.Value = USB28Brightness
         End If
     End Sub
 
@@ -938,9 +938,9 @@ Public Class Options
     ''' </summary>
     Private Sub lblContrast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblContrast.Click
         If bCMOS Then
-            GTrackBar_Contrast.Value = 0
+            GTrackBar_Contrast.Value = VimContrast
         Else
-            GTrackBar_Contrast.Value = 48
+            GTrackBar_Contrast.Value = USB28Contrast
         End If
 
     End Sub
