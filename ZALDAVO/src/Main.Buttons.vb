@@ -19,8 +19,8 @@ Partial Public Class Main
             ' (640, 480).
             If xc > 360 Then xc = 360
             If yc > 480 Then yc = 480
-            Dim ccc As Bitmap = New Bitmap(PictureBox3.Image)
-            Dim gc As Graphics = Graphics.FromImage(ccc)
+            Dim crop As Bitmap = New Bitmap(PictureBox3.Image)
+            Dim gc As Graphics = Graphics.FromImage(crop)
             Dim rectDest = New RectangleF(0, 0, 640, 480)
             ' The window starts at (2*yc-320, 2*xc-240), so the crop origin moves two pixels for
             ' each step of the centre. yc is the horizontal centre and xc the vertical one.
@@ -28,7 +28,7 @@ Partial Public Class Main
             Dim rectSource = New RectangleF(320 - (320 - yc) * 2, 240 - (240 - xc) * 2, 640, 480)
             gc.DrawImage(sImage, rectDest, rectSource, GraphicsUnit.Pixel)
             gc.Dispose()
-            PictureBox3.Image = ccc
+            PictureBox3.Image = crop
             GLB.oImage = PictureBox3.Image
             oImage1 = GLB.oImage
             btnCap.Text = "Test"
@@ -623,10 +623,10 @@ Partial Public Class Main
                 g.DrawImage(ZoomImage, 0, 0, 640, 480)
                 g.Dispose()
                 PictureBox1.Image = bmp
-                ' cc starts as the whole scaled snapshot, and the crop is drawn over it.
-                Dim cc As Bitmap = New Bitmap(PictureBox1.Image)
-                Dim g1 As Graphics = Graphics.FromImage(cc)
-                ' When zoomed the destination is viWidth x viHeight, larger than cc, so only the
+                ' crop starts as the whole scaled snapshot, and the zoomed part is drawn over it.
+                Dim crop As Bitmap = New Bitmap(PictureBox1.Image)
+                Dim g1 As Graphics = Graphics.FromImage(crop)
+                ' When zoomed the destination is viWidth x viHeight, larger than crop, so only the
                 ' part that fits the 640x480 bitmap is kept.
                 Dim rectDest = New RectangleF(0, 0, viWidth, viHeight)
                 ' The source rectangle maps the pan offset and zoomed size back into the snapshot.
@@ -635,7 +635,7 @@ Partial Public Class Main
                 Dim rectSource = New RectangleF(Math.Abs(GLB.vLeft) * GLB.SaveRatio / ZoomFactor, Math.Abs(GLB.vTop) * GLB.SaveRatio / ZoomFactor, viWidth * GLB.SaveRatio / ZoomFactor, viHeight * GLB.SaveRatio / ZoomFactor)
                 g1.DrawImage(ZoomImage, rectDest, rectSource, GraphicsUnit.Pixel)
                 g1.Dispose()
-                PictureBox1.Image = cc
+                PictureBox1.Image = crop
             Else
                 PictureBox1.Image = ZoomImage
             End If

@@ -16,18 +16,18 @@ Partial Public Class Main
         Dim Mean() As Single, ROMP() As Single
         Dim RingMean, DeltaR3 As Single
         Dim AVG As Double
-        Dim Scooterror(,) As Single
+        Dim BlockMean(,) As Single
         Dim ROMParrayC(,) As Byte
         Dim cB, ctany As Double
         Dim LimitC As Single
         Dim cC As Double
         Dim DeltaR As Single
-        Dim ti, LimitCV, xxx As Integer
+        Dim ti, LimitCV, PrevTi As Integer
         Dim LimitAvg As Single
         Dim DMCount, cTotal, MPOC, RDC, SuDelta, DPC, PeakVal, Rtd1, cRtd As Integer
         Dim RRx1, Rx1, RRx2, Rx2, RRy1, Ry1, RRy2, Ry2, RsnrDeltaR, RSNR, Rm, RF As Single
         Dim cmmm, cMean, cMMeanPO, cNbr, cMPO, cSaliency, RscratchT As Single
-        Dim ri, yyy, cr, dR, dA, WinA, WinR As Integer
+        Dim ri, PrevRi, cr, dR, dA, WinA, WinR As Integer
         Dim D2 As Integer
         Dim MyLockBitmapArray As BitmapBytes
         Dim rnewimage As New Bitmap(GLB.oImage)
@@ -72,7 +72,7 @@ Partial Public Class Main
         ReDim ROMP(10) : ReDim Mean(10)
         ReDim ROMParrayC(480, 640)
         DeltaR = 0 : AVG = 0
-        ReDim Scooterror(479, 639)
+        ReDim BlockMean(479, 639)
         LimitC = 0 : D2 = 0
         ' Scra rows 0..100 and columns 0..10 are cleared; results are stored from row 1.
         For ti = 0 To 100 : For ri = 0 To 10 : GLB.Scra(ti, ri) = 0 : Next ri : Next ti
@@ -275,7 +275,7 @@ Partial Public Class Main
                 AVG = (AVG / 48) / 64
                 For cv = (ti - 1) * 48 To ti * 48 - 1
                     For ct = (ri - 1) * 64 To ri * 64 - 1
-                        Scooterror(cv, ct) = AVG
+                        BlockMean(cv, ct) = AVG
                     Next ct
                 Next cv
             Next ri
@@ -371,7 +371,7 @@ Partial Public Class Main
                     RSNR = (RingMean - LimitCV) / LimitCV
                 End If
                 If LimitCV < DOGMean Then Rm = Math.Abs((LimitCV - DOGMean) / LimitCV) Else Rm = 0
-                RF = Math.Abs((LimitCV - Scooterror(cv, ct)) / LimitCV)
+                RF = Math.Abs((LimitCV - BlockMean(cv, ct)) / LimitCV)
                 If bMPO = False Then
                     ' Outside the R5b circle only brighter neighbours count, at half the saliency,
                     ' or a contrast to the block mean above twice it.
@@ -548,7 +548,7 @@ Partial Public Class Main
                 Next dA
             Next ri
         Next ti
-        xxx = 0 : yyy = 0 : GLB.Scount = 0
+        PrevTi = 0 : PrevRi = 0 : GLB.Scount = 0
         For ti = 1 To 358
             ' The upper bound is evaluated once; rc = 125 scans radii 1..100.
             For ri = 1 To rc * 100 / 125
@@ -558,13 +558,13 @@ Partial Public Class Main
                     ' folded into the current entry, and column 2 counts the merged cells.
                     ' Otherwise a new entry starts. Entries are 1-based, so row 0 of Scra stays
                     ' unused.
-                    If Math.Abs(ti - xxx) > 1 Or Math.Abs(ri - yyy) > 1 Then
+                    If Math.Abs(ti - PrevTi) > 1 Or Math.Abs(ri - PrevRi) > 1 Then
                         GLB.Scount = GLB.Scount + 1
                         GLB.Scra(GLB.Scount, 0) = ti : GLB.Scra(GLB.Scount, 1) = ri : GLB.Scra(GLB.Scount, 2) = 1
                     Else
                         GLB.Scra(GLB.Scount, 2) = GLB.Scra(GLB.Scount, 2) + 1  'counts although recorded beforehand
                     End If
-                    xxx = ti : yyy = ri
+                    PrevTi = ti : PrevRi = ri
                 End If
             Next ri
         Next ti

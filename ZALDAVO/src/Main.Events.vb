@@ -265,7 +265,6 @@ Partial Public Class Main
 
     End Sub
     Private Sub Timer_mouse_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_mouse.Tick
-        Dim iuserDefinedWindowsMessage As Integer
         ' MouseEvent codes: 1 to 4 move the guide centre by one pixel, 5 and 6 change Zsize, and 7
         ' to 10 move the video control by two pixels. Any other value does nothing.
         Select Case MouseEvent

@@ -259,7 +259,7 @@ Lab312:
     ''' </summary>
     Private Sub FindC()
 
-        Dim Zsize_240 As Integer
+        Dim SquareSize As Integer
         Dim x2m, y2m As Integer
         Dim bstY, bstX As Integer
         Dim i, j, k, n, m As Integer
@@ -344,16 +344,16 @@ Lab312:
             Yc = Math.Round((x2m + y2m) / 2)
         Else
             '基曜定位光点中心
-            Zsize_240 = Zsize - 5
+            SquareSize = Zsize - 5
             imin = 100000000
             ' Slides a (Zsize-5) square in steps of 10 and keeps the darkest (lowest-sum) one, the
             ' first on ties. With Zsize 180 the square is 175, and start points stop 50 short of
             ' the square reaching the frame edge.
-            For i = GLB.yStart To 639 - Zsize_240 - 50 Step 10       '用以求出梢亮最大的行数
-                For j = GLB.xStart To 479 - Zsize_240 - 50 Step 10
+            For i = GLB.yStart To 639 - SquareSize - 50 Step 10       '用以求出梢亮最大的行数
+                For j = GLB.xStart To 479 - SquareSize - 50 Step 10
                     it = 0
-                    For y = i To i + Zsize_240 - 1
-                        For x = j To j + Zsize_240 - 1
+                    For y = i To i + SquareSize - 1
+                        For x = j To j + SquareSize - 1
                             it = it + imed0(x, y)
                         Next
                     Next
@@ -595,17 +595,17 @@ Lab312:
     Public Sub Enlarge()
 
         sImage = PictureBox1.Image
-        Dim bmpFromFile As New Bitmap(640, 480)
-        Dim g As Graphics = Graphics.FromImage(bmpFromFile)
+        Dim bmpScaled As New Bitmap(640, 480)
+        Dim g As Graphics = Graphics.FromImage(bmpScaled)
         g.DrawImage(sImage, 0, 0, 640, 480)
         g.Dispose()
         ' PictureBox1 and PictureBox3 now share this one bitmap object.
-        PictureBox1.Image = bmpFromFile
-        PictureBox3.Image = bmpFromFile
+        PictureBox1.Image = bmpScaled
+        PictureBox3.Image = bmpScaled
 
-        Dim bmpFromFile1 As New Bitmap(PictureBox3.Image)
-        Dim g1 As Graphics = Graphics.FromImage(bmpFromFile1)
-        Dim _BMPEditor As New BitmapBytes(bmpFromFile1)
+        Dim bmpZoomed As New Bitmap(PictureBox3.Image)
+        Dim g1 As Graphics = Graphics.FromImage(bmpZoomed)
+        Dim _BMPEditor As New BitmapBytes(bmpZoomed)
         _BMPEditor.LockBitmap()
         imed0 = _BMPEditor.MyBmpArray
         ' Arrays are reference types, so imedt and imed0 name one buffer; FindC's fallback and
@@ -636,7 +636,7 @@ Lab312:
             Dim ROI_dst As RectangleF = New RectangleF(320 - (320 - yc) * 2, 240 - (240 - xc) * 2, 640, 480)
             g1.DrawImage(sImage, ROI, ROI_dst, GraphicsUnit.Pixel)
 
-            PictureBox3.Image = bmpFromFile1
+            PictureBox3.Image = bmpZoomed
             If GLB.HLite = 2 And GLB.bCali = False Then
                 fImage = PictureBox3.Image
             Else

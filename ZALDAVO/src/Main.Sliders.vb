@@ -12,12 +12,12 @@ Partial Public Class Main
     Private Sub PictureBox3_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles PictureBox3.Paint, PictureBox1.Paint
         Dim fnt1 As New Font("Arial", 14)
         Dim brsh1 As New SolidBrush(Color.OrangeRed)
-        Dim texxx As PointF = New PointF()
+        Dim textOrigin As PointF = New PointF()
         ' The file name is drawn only when ImageExplore is False.
         If ImageExplore = False Then
-            texxx.X = 10
-            texxx.Y = 10
-            e.Graphics.DrawString(fileName_noPath, fnt1, brsh1, texxx)
+            textOrigin.X = 10
+            textOrigin.Y = 10
+            e.Graphics.DrawString(fileName_noPath, fnt1, brsh1, textOrigin)
         End If
         fnt1.Dispose()
         brsh1.Dispose()

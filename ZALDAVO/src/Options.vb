@@ -732,25 +732,25 @@ Public Class Options
     Private Sub btnNew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNew.Click
 
         Dim myFile As String
-        Dim tempx As String
-        Dim tempFile As String
-        Dim temped As Boolean = False
+        Dim backupFile As String
+        Dim templateFile As String
+        Dim backedUp As Boolean = False
         Dim msg As String
         If RadioButton5.Checked Then
-            tempx = filePath & "\" & txtReport.Text & "_" & Format(Now, "yyMMddHHmmss") & ".xls"
+            backupFile = filePath & "\" & txtReport.Text & "_" & Format(Now, "yyMMddHHmmss") & ".xls"
             myFile = filePath & "\" & txtReport.Text & ".xls"
             If System.IO.File.Exists(myFile) Then
-                System.IO.File.Copy(myFile, tempx)
+                System.IO.File.Copy(myFile, backupFile)
                 System.IO.File.Delete(myFile)
-                temped = True
+                backedUp = True
             End If
             ' The .xls template is read from My Documents, and the .txt template from the current
             ' directory.
-            tempFile = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Template.xls"
-            System.IO.File.Copy(tempFile, myFile)
+            templateFile = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Template.xls"
+            System.IO.File.Copy(templateFile, myFile)
             Main.sumFile = myFile
-            If temped Then
-                msg = My.Resources.Resources.NewFile1 & " " & txtReport.Text & My.Resources.Resources.NewFile21 & " " & My.Resources.Resources.NewFile3 & " " & tempx & "."
+            If backedUp Then
+                msg = My.Resources.Resources.NewFile1 & " " & txtReport.Text & My.Resources.Resources.NewFile21 & " " & My.Resources.Resources.NewFile3 & " " & backupFile & "."
             Else
                 msg = My.Resources.Resources.NewFile1 & " " & txtReport.Text & My.Resources.Resources.NewFile21
             End If
@@ -759,18 +759,18 @@ Public Class Options
 
             MsgBox(msg)
         Else
-            tempx = filePath & "\" & txtReport.Text & "_" & Format(Now, "yyMMddHHmmss") & ".txt"
+            backupFile = filePath & "\" & txtReport.Text & "_" & Format(Now, "yyMMddHHmmss") & ".txt"
             myFile = filePath & "\" & txtReport.Text & ".txt"
             If System.IO.File.Exists(myFile) Then
-                System.IO.File.Copy(myFile, tempx)
+                System.IO.File.Copy(myFile, backupFile)
                 System.IO.File.Delete(myFile)
-                temped = True
+                backedUp = True
             End If
-            tempFile = Environment.CurrentDirectory & "\Template.txt"
-            System.IO.File.Copy(tempFile, myFile)
+            templateFile = Environment.CurrentDirectory & "\Template.txt"
+            System.IO.File.Copy(templateFile, myFile)
             Main.sumFile = myFile
-            If temped Then
-                msg = My.Resources.Resources.NewFile1 & " " & txtReport.Text & My.Resources.Resources.NewFile22 & " " & My.Resources.Resources.NewFile3 & " " & tempx & "."
+            If backedUp Then
+                msg = My.Resources.Resources.NewFile1 & " " & txtReport.Text & My.Resources.Resources.NewFile22 & " " & My.Resources.Resources.NewFile3 & " " & backupFile & "."
             Else
                 msg = My.Resources.Resources.NewFile1 & " " & txtReport.Text & My.Resources.Resources.NewFile22
             End If
@@ -787,9 +787,9 @@ Public Class Options
     ''' </summary>
     Private Sub btnFBD_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFBD.Click
         Dim myRet As DialogResult
-        Dim tempx As String
+        Dim backupFile As String
         Dim myFile As String
-        Dim tempFile As String
+        Dim templateFile As String
 
 
         Main.FolderBrowserDialog1.Description = My.Resources.Resources.SelectFolder
@@ -801,14 +801,14 @@ Public Class Options
             filePath = Main.FolderBrowserDialog1.SelectedPath
             txtFilePath.Text = filePath
             myFile = filePath & "\" & txtReport.Text & ".xls"
-            tempx = filePath & "\" & txtReport.Text & "_" & Format(Now, "yyMMddHHmmss") & ".xls"
+            backupFile = filePath & "\" & txtReport.Text & "_" & Format(Now, "yyMMddHHmmss") & ".xls"
             If System.IO.File.Exists(myFile) Then
-                System.IO.File.Copy(myFile, tempx)
+                System.IO.File.Copy(myFile, backupFile)
                 System.IO.File.Delete(myFile)
             End If
             Main.sumFile = myFile
-            tempFile = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Template.xls"
-            System.IO.File.Copy(tempFile, myFile)
+            templateFile = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Template.xls"
+            System.IO.File.Copy(templateFile, myFile)
 
             Main.sFileLine = 8
         End If
