@@ -26,7 +26,6 @@ namespace CVPlusAutoUpdate {
         public bool AutoUpdate(
             ref string CommandLine,
             string RemotePath) {
-            bool AutoUpdate = false;
             string InstallPath;
             string Seperator = "&**#@!";
             string ReMotePath;
@@ -79,7 +78,7 @@ namespace CVPlusAutoUpdate {
                             System.Diagnostics.Process.Start(Application.StartupPath + @"\CVPlusAutoUpdate.exe", args);
                             AppClosed = true;
                         } else if (lngYesNo == DialogResult.No) {
-                            return (AutoUpdate);
+                            return (false);
                         }
                     } else {
                         Interaction.MsgBox("No Updates are available.", (MsgBoxStyle.OkOnly), null);

@@ -114,7 +114,6 @@ Partial Public Class Main
         Dim n As Integer
         Dim mpXY As Single
         Dim mpZoneS As String
-        Dim Status_XY As String
         ' One factor from the 640-pixel width scales both axes. Mouse X becomes the column yc
         ' and mouse Y the row xc.
         mpX = 640 / (PictureBox1.Width)
@@ -148,8 +147,7 @@ Partial Public Class Main
                         mpZoneS = "C"
                     End If
 
-                    Status_XY = My.Resources.Diameter & iDia(n) & "µm " & My.Resources.Width & iWidth(n) & "µm " & My.Resources.Zone & "=" & mpZoneS
-                    ToolStripStatusLabel0.Text = Status_XY
+                    ToolStripStatusLabel0.Text = My.Resources.Diameter & iDia(n) & "µm " & My.Resources.Width & iWidth(n) & "µm " & My.Resources.Zone & "=" & mpZoneS
                 Else
                     If GLB.fileName_noPath = My.Resources.Frozen Then
                         ToolStripStatusLabel0.Text = My.Resources.FrozenImage

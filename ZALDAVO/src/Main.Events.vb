@@ -56,46 +56,26 @@ Partial Public Class Main
     ''' "MM:". Slots 12 and 22 each appear on two lines with different MM slots.
     ''' </summary>
     Public Sub UpdateReportTxt(ByVal fn5 As String)
-        Dim aLine As String
         Dim F2 As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(fn5, False)
-        aLine = My.Resources.z1Report01
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report02
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report03
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report04
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report05
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report06 & iCriteria(12) & " MM:" & iCriteria(34)
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report07 & iCriteria(12) & " MM:" & iCriteria(36)
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report08 & iCriteria(22) & " MM:" & iCriteria(46)
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report09 & iCriteria(22) & " MM:" & iCriteria(48)
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report10 & iCriteria(14) & " MM:" & iCriteria(38)
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report11 & iCriteria(16) & " MM:" & iCriteria(40)
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report12 & iCriteria(24) & " MM:" & iCriteria(50)
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report13 & iCriteria(26) & " MM:" & iCriteria(52)
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report14 & iCriteria(28) & " MM:" & iCriteria(54)
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report15 & iCriteria(20) & " MM:" & iCriteria(44)
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report16
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report17 & iCriteria(32) & " MM:" & iCriteria(58)
-        F2.WriteLine(aLine)
-        aLine = ""
-        F2.WriteLine(aLine)
-        aLine = My.Resources.z1Report18
-        F2.WriteLine(aLine)
+        F2.WriteLine(My.Resources.z1Report01)
+        F2.WriteLine(My.Resources.z1Report02)
+        F2.WriteLine(My.Resources.z1Report03)
+        F2.WriteLine(My.Resources.z1Report04)
+        F2.WriteLine(My.Resources.z1Report05)
+        F2.WriteLine(My.Resources.z1Report06 & iCriteria(12) & " MM:" & iCriteria(34))
+        F2.WriteLine(My.Resources.z1Report07 & iCriteria(12) & " MM:" & iCriteria(36))
+        F2.WriteLine(My.Resources.z1Report08 & iCriteria(22) & " MM:" & iCriteria(46))
+        F2.WriteLine(My.Resources.z1Report09 & iCriteria(22) & " MM:" & iCriteria(48))
+        F2.WriteLine(My.Resources.z1Report10 & iCriteria(14) & " MM:" & iCriteria(38))
+        F2.WriteLine(My.Resources.z1Report11 & iCriteria(16) & " MM:" & iCriteria(40))
+        F2.WriteLine(My.Resources.z1Report12 & iCriteria(24) & " MM:" & iCriteria(50))
+        F2.WriteLine(My.Resources.z1Report13 & iCriteria(26) & " MM:" & iCriteria(52))
+        F2.WriteLine(My.Resources.z1Report14 & iCriteria(28) & " MM:" & iCriteria(54))
+        F2.WriteLine(My.Resources.z1Report15 & iCriteria(20) & " MM:" & iCriteria(44))
+        F2.WriteLine(My.Resources.z1Report16)
+        F2.WriteLine(My.Resources.z1Report17 & iCriteria(32) & " MM:" & iCriteria(58))
+        F2.WriteLine("")
+        F2.WriteLine(My.Resources.z1Report18)
         F2.Close()
 
     End Sub

@@ -101,48 +101,48 @@ Partial Public Class Main
                 End If
                 If (y - 1 >= 0) And (x + 1) < TempBit.Width Then
                     col = TempBit.GetPixel(x + 1, y - 1)
-                    TempVt(1) = CInt(col.R)
+                    TempVt(1) = col.R
                 Else
                     TempVt(1) = 0
                 End If
                 If (y - 1) >= 0 Then
                     col = TempBit.GetPixel(x, y - 1)
-                    TempVt(2) = CInt(col.R)
+                    TempVt(2) = col.R
                 Else
                     TempVt(2) = 0
                 End If
                 If (x + 1) < TempBit.Width Then
                     col = TempBit.GetPixel(x + 1, y)
-                    TempVt(3) = CInt(col.R)
+                    TempVt(3) = col.R
                 Else
                     TempVt(3) = 0
                 End If
                 If (x - 1) >= 0 Then
                     col = TempBit.GetPixel(x - 1, y)
-                    TempVt(4) = CInt(col.R)
+                    TempVt(4) = col.R
                 Else
                     TempVt(4) = 0
                 End If
                 If (x - 1) >= 0 And (y + 1) < TempBit.Height Then
                     col = TempBit.GetPixel(x - 1, y + 1)
-                    TempVt(5) = CInt(col.R)
+                    TempVt(5) = col.R
                 Else
                     TempVt(5) = 0
                 End If
                 If (y + 1) < TempBit.Height Then
                     col = TempBit.GetPixel(x, y + 1)
-                    TempVt(6) = CInt(col.R)
+                    TempVt(6) = col.R
                 Else
                     TempVt(6) = 0
                 End If
                 If (x + 1) < TempBit.Width And (y + 1) < TempBit.Height Then
                     col = TempBit.GetPixel(x + 1, y + 1)
-                    TempVt(7) = CInt(col.R)
+                    TempVt(7) = col.R
                 Else
                     TempVt(7) = 0
                 End If
                 col = TempBit.GetPixel(x, y)
-                TempVt(8) = CInt(col.R)
+                TempVt(8) = col.R
                 ' Sorting in ascending order puts the fifth-smallest value at index 4, and that
                 ' value becomes the new pixel.
                 Array.Sort(TempVt)

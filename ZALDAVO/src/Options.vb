@@ -73,7 +73,6 @@ Public Class Options
     End Sub
 
     Private Sub Options_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim nFormat As Int32 = 0
         ' An error skips only its own statement, so the snapshot that Reset restores from is still
         ' taken.
         On Error Resume Next
@@ -178,8 +177,7 @@ Public Class Options
         GTrackBar_Contrast.MaxValue = Main.AxVideoCap1.Contrast.Max
         GTrackBar_Contrast.Value = CValue
 
-        nFormat = fileType
-        Select Case nFormat
+        Select Case fileType
             Case 0
                 RadioButton1.Checked = True
             Case 1
