@@ -9,7 +9,6 @@ Public Class Options
     ''' it. It is -1 when formatNumber matched no format at load.
     ''' </summary>
     Private SelectedIndex0 As Integer
-    Private RT As Integer
     Private Original_txtbase As String
     Private Original_txtSN As String
     Private Original_txtReport As String
@@ -195,8 +194,7 @@ Public Class Options
         txtSN.Text = Format(Val(Mid(fileName0, Len(fileName0) - 7, 4)) + 1, "0000")
 
         CheckBoxFB.Checked = bBar
-        RT = ReportType
-        If RT = 1 Then
+        If ReportType = 1 Then
             RadioButton5.Checked = True
             RadioButton6.Checked = False
         Else
