@@ -70,8 +70,6 @@ Public Class BitmapBytes
                 Next
             End If
 
-        Catch ex As Exception
-            Throw
         Finally
             If Not (bm Is Nothing) Then
                 If Not (MyBitmapData Is Nothing) Then bm.UnlockBits(MyBitmapData)
